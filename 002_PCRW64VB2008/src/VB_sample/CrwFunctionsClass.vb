@@ -402,4 +402,408 @@ Public Class CrwReceiveDataFunction
         _ret = crwReceiveData(_iPortNo, _iDSRCheck, _bpResDATA, _iDataLength)
     End Sub
 End Class
+
+Public Class CrwSendDataRRFunction
+    'データ送信 ReadResponse
+    Inherits CrwFunction
+
+    <DllImport("PCardRW64.dll", EntryPoint:="crwSendDataRR")> _
+    Private Shared Function crwSendDataRR(ByVal iPortNo As Short, ByVal iRetryCount As Short, ByVal lTimeOut As Integer, ByVal iDSRCheck As Short, _
+    ByVal lpData As IntPtr, ByVal iDataLength As Short, ByRef bpResDATA As IntPtr, ByRef piDataLength As Short) _
+    As Short
+    End Function
+
+    Public _ret As Short = 0                        '戻り値
+    '引数一覧
+    Public _iPortNo As Short                        'チャンネル番号
+    Public _iRetryCount As Short                    'リトライ回数
+    Public _lTimeOut As Integer                     'タイムアウト値
+    Public _iDSRCheck As Short                      'DSRのチェック方法指定フラグ
+    Public _lpData As IntPtr                        '(1)送信データ
+    Public _iDataLength As Short                    '(2)送信データの長さ
+    Public _bpResDATA As IntPtr                     '(3)受信したデータ
+    Public _piDataLength As Short                   '(4)受信したデータの長さ
+
+    Public Sub New(ByVal iPortNo As Short, ByVal iRetryCount As Short, ByVal lTimeOut As Integer, ByVal iDSRCheck As Short, _
+    ByVal lpData As IntPtr, ByVal iDataLength As Short, ByRef bpResDATA As IntPtr, ByRef piDataLength As Short, ByRef crwFunctionResultHandler As CrwFunctionResultHandler)
+        MyBase.New(crwFunctionResultHandler)
+        _iPortNo = iPortNo
+        _iRetryCount = iRetryCount
+        _lTimeOut = lTimeOut
+        _iDSRCheck = iDSRCheck
+        _lpData = lpData
+        _iDataLength = iDataLength
+        _bpResDATA = bpResDATA
+        _piDataLength = piDataLength
+    End Sub
+
+    Public Overloads Overrides Sub DoCall()
+        _ret = crwSendDataRR(_iPortNo, _iRetryCount, _lTimeOut, _iDSRCheck, _lpData, _iDataLength, _bpResDATA, _piDataLength)
+    End Sub
+End Class
+
+Public Class CrwSendDataBCCFunction
+    'BCC付きデータ送信
+    Inherits CrwFunction
+
+    <DllImport("PCardRW64.dll", EntryPoint:="crwSendDataBCC")> _
+    Private Shared Function crwSendDataBCC(ByVal iPortNo As Short, ByVal iACKCheck As Short, ByVal iRetryCount As Short, ByVal lTimeOut As Integer, _
+    ByVal iDSRCheck As Short, ByVal lpData As IntPtr, ByVal iDataLength As Short) _
+    As Short
+    End Function
+
+    Public _ret As Short = 0                        '戻り値
+    '引数一覧
+    Public _iPortNo As Short                        'チャンネル番号
+    Public _iACKCheck As Short                      'ACK確認回数
+    Public _iRetryCount As Short                    'リトライ回数
+    Public _lTimeOut As Integer                     'タイムアウト値
+    Public _iDSRCheck As Short                      'DSRのチェック方法指定フラグ
+    Public _lpData As IntPtr                        '(1)送信データ
+    Public _iDataLength As Short                    '(2)送信データの長さ
+
+    Public Sub New(ByVal iPortNo As Short, ByVal iACKCheck As Short, ByVal iRetryCount As Short, ByVal lTimeOut As Integer, _
+    ByVal iDSRCheck As Short, ByVal lpData As IntPtr, ByVal iDataLength As Short, ByRef crwFunctionResultHandler As CrwFunctionResultHandler)
+        MyBase.New(crwFunctionResultHandler)
+        _iPortNo = iPortNo
+        _iACKCheck = iACKCheck
+        _iRetryCount = iRetryCount
+        _lTimeOut = lTimeOut
+        _iDSRCheck = iDSRCheck
+        _lpData = lpData
+        _iDataLength = iDataLength
+    End Sub
+
+    Public Overloads Overrides Sub DoCall()
+        _ret = crwSendDataBCC(_iPortNo, _iACKCheck, _iRetryCount, _lTimeOut, _iDSRCheck, _lpData, _iDataLength)
+    End Sub
+End Class
+
+Public Class CrwReceiveDataBCCFunction
+    'BCC付きデータ受信
+    Inherits CrwFunction
+
+    <DllImport("PCardRW64.dll", EntryPoint:="crwReceiveDataBCC")> _
+    Private Shared Function crwReceiveDataBCC(ByVal iPortNo As Short, ByVal iACKResponse As Short, ByVal lTimeOut As Integer, ByVal iDSRCheck As Short, _
+    ByRef bpResDATA As IntPtr, ByRef piDataLength As Short) _
+    As Short
+    End Function
+
+    Public _ret As Short = 0                        '戻り値
+    '引数一覧
+    Public _iPortNo As Short                        'チャンネル番号
+    Public _iACKResponse As Short                   'ACK応答要求
+    Public _lTimeOut As Integer                     'タイムアウト値
+    Public _iDSRCheck As Short                      'DSRのチェック方法指定フラグ
+    Public _bpResDATA As IntPtr                     '(1)受信したデータ
+    Public _piDataLength As Short                   '(2)受信したデータの長さ
+
+    Public Sub New(ByVal iPortNo As Short, ByVal iACKResponse As Short, ByVal lTimeOut As Integer, ByVal iDSRCheck As Short, _
+    ByRef bpResDATA As IntPtr, ByRef piDataLength As Short, ByRef crwFunctionResultHandler As CrwFunctionResultHandler)
+        MyBase.New(crwFunctionResultHandler)
+        _iPortNo = iPortNo
+        _iACKResponse = iACKResponse
+        _lTimeOut = lTimeOut
+        _iDSRCheck = iDSRCheck
+        _bpResDATA = bpResDATA
+        _piDataLength = piDataLength
+    End Sub
+
+    Public Overloads Overrides Sub DoCall()
+        _ret = crwReceiveDataBCC(_iPortNo, _iACKResponse, _lTimeOut, _iDSRCheck, _bpResDATA, _piDataLength)
+    End Sub
+End Class
+
+Public Class CrwComRXBufferClearFunction
+    '受信バッファクリア
+    Inherits CrwFunction
+
+    ' The handlers read the result as a Short code with 0 for success, so it is taken as Short.
+    <DllImport("PCardRW64.dll", EntryPoint:="crwComRXBufferClear")> _
+    Private Shared Function crwComRXBufferClear(ByVal iPortNo As Short) _
+    As Short
+    End Function
+
+    Public _ret As Int16 = 0                        '戻り値
+    '引数一覧
+    Public _iPortNo As Short                        'チャンネル番号
+
+    Public Sub New(ByVal iPortNo As Short, ByRef crwFunctionResultHandler As CrwFunctionResultHandler)
+        MyBase.New(crwFunctionResultHandler)
+        _iPortNo = iPortNo
+    End Sub
+
+    Public Overloads Overrides Sub DoCall()
+        _ret = crwComRXBufferClear(_iPortNo)
+    End Sub
+End Class
+
+Public Class CrwSendBinaryDataQRFunction
+    'バイナリデータ送信 QueueRead
+    Inherits CrwFunction
+
+    <DllImport("PCardRW64.dll", EntryPoint:="crwSendBinaryDataQR")> _
+    Private Shared Function crwSendBinaryDataQR(ByVal iPortNo As Short, ByVal lTimeOut As Integer, ByVal iDSRCheck As Short, ByVal iCTSCheck As Short, _
+    ByVal lpData() As Byte, ByVal iDataLength As Short) _
+    As Short
+    End Function
+
+    Public _ret As Short = 0                        '戻り値
+    '引数一覧
+    Public _iPortNo As Short                        'チャンネル番号
+    Public _lTimeOut As Integer                     'タイムアウト値
+    Public _iDSRCheck As Short                      'DSRのチェック方法指定フラグ
+    Public _iCTSCheck As Short                      'CTSのチェック方法指定フラグ
+    Public _lpData() As Byte                        '(1)送信データ
+    Public _iDataLength As Short                    '(2)送信データの長さ
+
+    Public Sub New(ByVal iPortNo As Short, ByVal lTimeOut As Integer, ByVal iDSRCheck As Short, ByVal iCTSCheck As Short, _
+    ByVal lpData() As Byte, ByVal iDataLength As Short, ByRef crwFunctionResultHandler As CrwFunctionResultHandler)
+        MyBase.New(crwFunctionResultHandler)
+        _iPortNo = iPortNo
+        _lTimeOut = lTimeOut
+        _iDSRCheck = iDSRCheck
+        _iCTSCheck = iCTSCheck
+        _lpData = lpData
+        _iDataLength = iDataLength
+    End Sub
+
+    Public Overloads Overrides Sub DoCall()
+        _ret = crwSendBinaryDataQR(_iPortNo, _lTimeOut, _iDSRCheck, _iCTSCheck, _lpData, _iDataLength)
+    End Sub
+End Class
+
+Public Class CrwReceiveBinaryDataFunction
+    'バイナリデータ受信
+    Inherits CrwFunction
+
+    <DllImport("PCardRW64.dll", EntryPoint:="crwReceiveBinaryData")> _
+    Private Shared Function crwReceiveBinaryData(ByVal iPortNo As Short, ByVal lTimeOut As Integer, ByVal iDSRCheck As Short, _
+    <[In](), Out()> ByVal lpData() As Byte, ByVal iDataLength As Short, ByRef piDataLength As Short) _
+    As Short
+    End Function
+
+    Public _ret As Short = 0                        '戻り値
+    '引数一覧
+    Public _iPortNo As Short                        'チャンネル番号
+    Public _lTimeOut As Integer                     'タイムアウト値
+    Public _iDSRCheck As Short                      'DSRのチェック方法指定フラグ
+    Public _lpData() As Byte                        '(1)受信したデータ
+    Public _iDataLength As Short                    '(2)受信バッファの長さ
+    Public _piDataLength As Short                   '(3)受信したデータの長さ
+
+    Public Sub New(ByVal iPortNo As Short, ByVal lTimeOut As Integer, ByVal iDSRCheck As Short, _
+    ByVal lpData() As Byte, ByVal iDataLength As Short, ByRef piDataLength As Short, ByRef crwFunctionResultHandler As CrwFunctionResultHandler)
+        MyBase.New(crwFunctionResultHandler)
+        _iPortNo = iPortNo
+        _lTimeOut = lTimeOut
+        _iDSRCheck = iDSRCheck
+        _lpData = lpData
+        _iDataLength = iDataLength
+        _piDataLength = piDataLength
+    End Sub
+
+    Public Overloads Overrides Sub DoCall()
+        _ret = crwReceiveBinaryData(_iPortNo, _lTimeOut, _iDSRCheck, _lpData, _iDataLength, _piDataLength)
+    End Sub
+End Class
+
+Public Class CrwSetResponseEventProcFunction
+    'レスポンスイベント通知関数設定
+    Inherits CrwFunction
+
+    <DllImport("PCardRW64.dll", EntryPoint:="crwSetResponseEventProc")> _
+    Private Shared Function crwSetResponseEventProc(ByVal iPortNo As Short, ByVal iRecMode As Short, ByVal lTimeOut As Integer, _
+    ByVal pResponseEventProc As CallBack, ByVal pParam As Integer, ByVal lEvent As Integer) _
+    As Short
+    End Function
+
+    Public _ret As Short = 0                        '戻り値
+    '引数一覧
+    Public _iPortNo As Short                        'チャンネル番号
+    Public _iRecMode As Short                       '受信方法識別フラグ
+    Public _lTimeOut As Integer                     'タイムアウト値
+    Public _pResponseEventProc As CallBack          'コールバック関数
+    Public _pParam As Integer
+    Public _lEvent As Integer                       'イベントマスク
+
+    Public Sub New(ByVal iPortNo As Short, ByVal iRecMode As Short, ByVal lTimeOut As Integer, _
+    ByVal pResponseEventProc As CallBack, ByVal pParam As Integer, ByVal lEvent As Integer, ByRef crwFunctionResultHandler As CrwFunctionResultHandler)
+        MyBase.New(crwFunctionResultHandler)
+        _iPortNo = iPortNo
+        _iRecMode = iRecMode
+        _lTimeOut = lTimeOut
+        _pResponseEventProc = pResponseEventProc
+        _pParam = pParam
+        _lEvent = lEvent
+    End Sub
+
+    Public Overloads Overrides Sub DoCall()
+        _ret = crwSetResponseEventProc(_iPortNo, _iRecMode, _lTimeOut, _pResponseEventProc, _pParam, _lEvent)
+    End Sub
+End Class
+
+Public Class CrwSetReceiveDataBCCEventProcFunction
+    'BCC受信イベント通知関数設定
+    Inherits CrwFunction
+
+    <DllImport("PCardRW64.dll", EntryPoint:="crwSetReceiveDataBCCEventProc")> _
+    Private Shared Function crwSetReceiveDataBCCEventProc(ByVal iPortNo As Short, ByVal iACKResponse As Short, ByVal lTimeOut As Integer, _
+    ByVal pReceiveBCCEventProc As CallBack4, ByVal pParam As Integer, ByVal lEvent As Integer) _
+    As Short
+    End Function
+
+    Public _ret As Short = 0                        '戻り値
+    '引数一覧
+    Public _iPortNo As Short                        'チャンネル番号
+    Public _iACKResponse As Short                   'ACK応答要求
+    Public _lTimeOut As Integer                     'タイムアウト値
+    Public _pReceiveBCCEventProc As CallBack4       'コールバック関数
+    Public _pParam As Integer
+    Public _lEvent As Integer                       'イベントマスク
+
+    Public Sub New(ByVal iPortNo As Short, ByVal iACKResponse As Short, ByVal lTimeOut As Integer, _
+    ByVal pReceiveBCCEventProc As CallBack4, ByVal pParam As Integer, ByVal lEvent As Integer, ByRef crwFunctionResultHandler As CrwFunctionResultHandler)
+        MyBase.New(crwFunctionResultHandler)
+        _iPortNo = iPortNo
+        _iACKResponse = iACKResponse
+        _lTimeOut = lTimeOut
+        _pReceiveBCCEventProc = pReceiveBCCEventProc
+        _pParam = pParam
+        _lEvent = lEvent
+    End Sub
+
+    Public Overloads Overrides Sub DoCall()
+        _ret = crwSetReceiveDataBCCEventProc(_iPortNo, _iACKResponse, _lTimeOut, _pReceiveBCCEventProc, _pParam, _lEvent)
+    End Sub
+End Class
+
+Public Class CrwSetCommEventProcFunction
+    '通信ポートイベント設定
+    Inherits CrwFunction
+
+    <DllImport("PCardRW64.dll", EntryPoint:="crwSetCommEventProc")> _
+    Private Shared Function crwSetCommEventProc(ByVal iPortNo As Short, ByVal pCommEventProc As CallBack3, ByVal pParam As Integer, ByVal lEvent As Integer) _
+    As Short
+    End Function
+
+    Public _ret As Short = 0                        '戻り値
+    '引数一覧
+    Public _iPortNo As Short                        'チャンネル番号
+    Public _pCommEventProc As CallBack3             'コールバック関数
+    Public _pParam As Integer
+    Public _lEvent As Integer                       'イベントマスク
+
+    Public Sub New(ByVal iPortNo As Short, ByVal pCommEventProc As CallBack3, ByVal pParam As Integer, ByVal lEvent As Integer, ByRef crwFunctionResultHandler As CrwFunctionResultHandler)
+        MyBase.New(crwFunctionResultHandler)
+        _iPortNo = iPortNo
+        _pCommEventProc = pCommEventProc
+        _pParam = pParam
+        _lEvent = lEvent
+    End Sub
+
+    Public Overloads Overrides Sub DoCall()
+        _ret = crwSetCommEventProc(_iPortNo, _pCommEventProc, _pParam, _lEvent)
+    End Sub
+End Class
+
+Public Class CrwIBBinarySendFunction
+    'バイナリファイル送信
+    Inherits CrwFunction
+
+    <DllImport("PCardRW64.dll", EntryPoint:="crwIBBinarySend")> _
+    Private Shared Function crwIBBinarySend(ByVal iPortNo As Short, ByVal iRetryCount As Short, ByVal iDSRCheck As Short, ByVal iCTSCheck As Short, _
+    ByVal iWidth As Short, ByVal iHeith As Short, ByVal iStartX As Short, ByVal lTimeOut As Integer, ByVal lComBufferSize As Integer, _
+    ByVal strPathFileName As String, ByRef COMSTS As IntPtr, ByRef ERRSEN As IntPtr) _
+    As Short
+    End Function
+
+    Public _ret As Short = 0                        '戻り値
+    '引数一覧
+    Public _iPortNo As Short                        'チャンネル番号
+    Public _iRetryCount As Short                    'リトライ回数
+    Public _iDSRCheck As Short                      'DSRのチェック方法指定フラグ
+    Public _iCTSCheck As Short                      'CTSのチェック方法指定フラグ
+    Public _iWidth As Short
+    Public _iHeith As Short
+    Public _iStartX As Short
+    Public _lTimeOut As Integer                     'タイムアウト値
+    Public _lComBufferSize As Integer               '送信バッファサイズ
+    Public _strPathFileName As String               '送信ファイル
+    Public _bpCOMSTS As IntPtr                      '(1)ステータス
+    Public _bpERRSEN As IntPtr                      '(2)エラーセンス
+
+    Public Sub New(ByVal iPortNo As Short, ByVal iRetryCount As Short, ByVal iDSRCheck As Short, ByVal iCTSCheck As Short, _
+    ByVal iWidth As Short, ByVal iHeith As Short, ByVal iStartX As Short, ByVal lTimeOut As Integer, ByVal lComBufferSize As Integer, _
+    ByVal strPathFileName As String, ByRef bpCOMSTS As IntPtr, ByRef bpERRSEN As IntPtr, ByRef crwFunctionResultHandler As CrwFunctionResultHandler)
+        MyBase.New(crwFunctionResultHandler)
+        _iPortNo = iPortNo
+        _iRetryCount = iRetryCount
+        _iDSRCheck = iDSRCheck
+        _iCTSCheck = iCTSCheck
+        _iWidth = iWidth
+        _iHeith = iHeith
+        _iStartX = iStartX
+        _lTimeOut = lTimeOut
+        _lComBufferSize = lComBufferSize
+        _strPathFileName = strPathFileName
+        _bpCOMSTS = bpCOMSTS
+        _bpERRSEN = bpERRSEN
+    End Sub
+
+    Public Overloads Overrides Sub DoCall()
+        _ret = crwIBBinarySend(_iPortNo, _iRetryCount, _iDSRCheck, _iCTSCheck, _iWidth, _iHeith, _iStartX, _lTimeOut, _lComBufferSize, _strPathFileName, _bpCOMSTS, _bpERRSEN)
+    End Sub
+End Class
+
+Public Class CrwPIDataSendFunction
+    'PIデータ送信
+    Inherits CrwFunction
+
+    <DllImport("PCardRW64.dll", EntryPoint:="crwPIDataSend")> _
+    Private Shared Function crwPIDataSend(ByVal iPortNo As Short, ByVal iRetryCount As Short, ByVal iDSRCheck As Short, ByVal iCTSCheck As Short, _
+    ByVal iWidth As Short, ByVal iHeith As Short, ByVal iStartX As Short, ByVal iStartY As Short, ByVal lTimeOut As Integer, ByVal lComBufferSize As Integer, _
+    ByVal strPathFileName As String, ByRef COMSTS As IntPtr, ByRef ERRSEN As IntPtr) _
+    As Short
+    End Function
+
+    Public _ret As Short = 0                        '戻り値
+    '引数一覧
+    Public _iPortNo As Short                        'チャンネル番号
+    Public _iRetryCount As Short                    'リトライ回数
+    Public _iDSRCheck As Short                      'DSRのチェック方法指定フラグ
+    Public _iCTSCheck As Short                      'CTSのチェック方法指定フラグ
+    Public _iWidth As Short
+    Public _iHeith As Short
+    Public _iStartX As Short
+    Public _iStartY As Short
+    Public _lTimeOut As Integer                     'タイムアウト値
+    Public _lComBufferSize As Integer               '送信バッファサイズ
+    Public _strPathFileName As String               '送信ファイル
+    Public _bpCOMSTS As IntPtr                      '(1)ステータス
+    Public _bpERRSEN As IntPtr                      '(2)エラーセンス
+
+    Public Sub New(ByVal iPortNo As Short, ByVal iRetryCount As Short, ByVal iDSRCheck As Short, ByVal iCTSCheck As Short, _
+    ByVal iWidth As Short, ByVal iHeith As Short, ByVal iStartX As Short, ByVal iStartY As Short, ByVal lTimeOut As Integer, ByVal lComBufferSize As Integer, _
+    ByVal strPathFileName As String, ByRef bpCOMSTS As IntPtr, ByRef bpERRSEN As IntPtr, ByRef crwFunctionResultHandler As CrwFunctionResultHandler)
+        MyBase.New(crwFunctionResultHandler)
+        _iPortNo = iPortNo
+        _iRetryCount = iRetryCount
+        _iDSRCheck = iDSRCheck
+        _iCTSCheck = iCTSCheck
+        _iWidth = iWidth
+        _iHeith = iHeith
+        _iStartX = iStartX
+        _iStartY = iStartY
+        _lTimeOut = lTimeOut
+        _lComBufferSize = lComBufferSize
+        _strPathFileName = strPathFileName
+        _bpCOMSTS = bpCOMSTS
+        _bpERRSEN = bpERRSEN
+    End Sub
+
+    Public Overloads Overrides Sub DoCall()
+        _ret = crwPIDataSend(_iPortNo, _iRetryCount, _iDSRCheck, _iCTSCheck, _iWidth, _iHeith, _iStartX, _iStartY, _lTimeOut, _lComBufferSize, _strPathFileName, _bpCOMSTS, _bpERRSEN)
+    End Sub
+End Class
 End Namespace

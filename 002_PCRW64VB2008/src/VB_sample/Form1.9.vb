@@ -695,7 +695,7 @@ Partial Friend Class Form1
             ' code may call back through them. A delegate held only in a local could be collected
             ' while still registered.
             myCallBack = New CallBack(AddressOf ResponseEvent)
-            ResponseEventCallBack = New ResponseEventDelegate(AddressOf ResponseEventProc)
+            ResponseEventCallBack = New ResponseEventDelegate(AddressOf crwResponseEventProc)
             ' All single bits together sum to 16143, so CShort cannot overflow, and -1 passes
             ' through unchanged.
             Me.CallCrwFunction(New CrwSetResponseEventProcFunction(CShort(Val(repPortNo.Text)), CShort(Val(repRecMode.Text)), CInt(Val(repTimeOut.Text)), myCallBack, 0, CShort(lEventMask), New CrwFunction.CrwFunctionResultHandler(AddressOf crwSetResponseEventProcResultInvoker)))
