@@ -458,7 +458,9 @@ static short reg(short iPortNo, Reg *(*which)(Port *), int kind, void *proc, int
     LOCKPORT(iPortNo);
     Reg *r = which(p);
     r->proc = proc; r->param = pParam; r->mask = lEvent;
+    /* what is already waiting is raised right after registration */
     if (proc && ((kind == K_RSP && p->rh) || (kind == K_BCC && hasframe(p)))) post(p, kind, 0);
+    if (proc && kind == K_COMM && p->rxn) post(p, kind, EV_RXCHAR);
     RET(0);
 }
 static Reg *rsp(Port *p) { return &p->rsp; }

@@ -356,13 +356,12 @@ Public Class CrwSendDataQRFunction
     Public _iDataLength As Short                     '(2)送信データの長さ
 
     Public Sub New(ByVal iPortNo As Short, ByVal lTimeOut As Integer, _
-    ByVal iDSRCheck As Short, ByVal lpData As String, ByVal iDataLength As IntPtr, ByRef crwFunctionResultHandler As CrwFunctionResultHandler)
+    ByVal iDSRCheck As Short, ByVal lpData As IntPtr, ByVal iDataLength As Short, ByRef crwFunctionResultHandler As CrwFunctionResultHandler)
         MyBase.New(crwFunctionResultHandler)
         _iPortNo = iPortNo
         _lTimeOut = lTimeOut
         _iDSRCheck = iDSRCheck
-        ' lpData must be text holding a number, or CLng throws InvalidCastException. The length
-        ' must fit in a Short, or CShort throws OverflowException above 32767.
+        ' The pointer and the length are taken as the caller passes them.
         _lpData = CType(CLng(lpData), IntPtr)
         _iDataLength = CShort(CInt(iDataLength))
     End Sub

@@ -231,6 +231,11 @@ Partial Friend Class Form1
         sts = 0
 
         On Error Resume Next
+        ' The library raises this on its own thread; the controls are handled on the window's thread.
+        If InvokeRequired Then
+            BeginInvoke(New CallBack3(AddressOf CommEvent), iPortNo, lBufferLen, lEvent, pParam)
+            Return 0
+        End If
         Select Case lEvent
 
             Case 1
@@ -290,7 +295,7 @@ Partial Friend Class Form1
 
                     'ポートをクローズする
                     ret = crwClosePort((iPortNo))
-                    If sts = 0 Then
+                    If ret = 0 Then
                         MsgBox("ポートをクローズしました！", MsgBoxStyle.Information, "[COMEvent]")
                     End If
                 End If
@@ -569,6 +574,6 @@ Public Delegate Function CallBack4(ByVal iPortNo As Short, ByVal lEvent As Integ
 #Region "×フォームに作ったもの"
 Friend Delegate Function CommEventDelegate(ByVal iPortNo As Short, ByVal lBufferLen As Integer, ByVal lEvent As Integer, ByVal pParam As Integer) As Short
 Friend Delegate Function ReceiveDataBCCEventDelegate(ByVal iPortNo As Short, ByVal lEvent As Integer, ByVal lpData As String, ByVal iDataLen As Short, ByVal pParam As Integer) As Short
-Friend Delegate Function ResponseEventDelegate(ByVal iPortNo As Short, ByVal lEvent As Integer, ByVal lpData As String, ByVal iDataLen As Short, ByVal pParam As Integer) As Short
+Friend Delegate Function ResponseEventDelegate(ByVal iPortNo As Short, ByVal lEvent As Integer, <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)> ByVal lpData As String, ByVal iDataLen As Short, ByVal pParam As Integer) As Short
 #End Region
 End Namespace

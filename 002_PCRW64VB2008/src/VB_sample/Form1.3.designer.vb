@@ -296,6 +296,7 @@ Partial Class Form1
         Me._OpSendDataBCC_1.ForeColor = System.Drawing.SystemColors.ControlText
         Me._OpSendDataBCC_1.Location = New System.Drawing.Point(48, 46)
         Me._OpSendDataBCC_1.Name = "_OpSendDataBCC_1"
+        Me.OpSendDataBCC.SetIndex(Me._OpSendDataBCC_1, CType(1, Short))
         Me._OpSendDataBCC_1.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me._OpSendDataBCC_1.Size = New System.Drawing.Size(135, 15)
         Me._OpSendDataBCC_1.TabIndex = 228
@@ -310,6 +311,7 @@ Partial Class Form1
         Me._OpSendDataBCC_0.ForeColor = System.Drawing.SystemColors.ControlText
         Me._OpSendDataBCC_0.Location = New System.Drawing.Point(7, 46)
         Me._OpSendDataBCC_0.Name = "_OpSendDataBCC_0"
+        Me.OpSendDataBCC.SetIndex(Me._OpSendDataBCC_0, CType(0, Short))
         Me._OpSendDataBCC_0.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me._OpSendDataBCC_0.Size = New System.Drawing.Size(41, 14)
         Me._OpSendDataBCC_0.TabIndex = 227
@@ -372,6 +374,7 @@ Partial Class Form1
         Me._OpSendDataBCC_2.ForeColor = System.Drawing.SystemColors.ControlText
         Me._OpSendDataBCC_2.Location = New System.Drawing.Point(48, 64)
         Me._OpSendDataBCC_2.Name = "_OpSendDataBCC_2"
+        Me.OpSendDataBCC.SetIndex(Me._OpSendDataBCC_2, CType(2, Short))
         Me._OpSendDataBCC_2.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me._OpSendDataBCC_2.Size = New System.Drawing.Size(135, 15)
         Me._OpSendDataBCC_2.TabIndex = 261
@@ -385,6 +388,7 @@ Partial Class Form1
         Me._OpSendDataBCC_3.ForeColor = System.Drawing.SystemColors.ControlText
         Me._OpSendDataBCC_3.Location = New System.Drawing.Point(48, 82)
         Me._OpSendDataBCC_3.Name = "_OpSendDataBCC_3"
+        Me.OpSendDataBCC.SetIndex(Me._OpSendDataBCC_3, CType(3, Short))
         Me._OpSendDataBCC_3.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me._OpSendDataBCC_3.Size = New System.Drawing.Size(153, 15)
         Me._OpSendDataBCC_3.TabIndex = 281
@@ -571,6 +575,7 @@ Partial Class Form1
         Me._OpSendDataBCC_4.ForeColor = System.Drawing.SystemColors.ControlText
         Me._OpSendDataBCC_4.Location = New System.Drawing.Point(48, 103)
         Me._OpSendDataBCC_4.Name = "_OpSendDataBCC_4"
+        Me.OpSendDataBCC.SetIndex(Me._OpSendDataBCC_4, CType(4, Short))
         Me._OpSendDataBCC_4.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me._OpSendDataBCC_4.Size = New System.Drawing.Size(147, 15)
         Me._OpSendDataBCC_4.TabIndex = 282

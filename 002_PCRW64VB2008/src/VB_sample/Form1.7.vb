@@ -203,7 +203,6 @@ Partial Friend Class Form1
             ' boxes stay empty.
             PortNames.Text = ConvertAnsiBSTRToString(bpPortNames)
 
-            DeleteAnsiBSTR(bpPortNames)
             ToolTip1.setToolTip(PortNames, PortNames.Text)
 
             NumOfPort.Text = piNumOfPort.ToString()
@@ -297,10 +296,6 @@ Partial Friend Class Form1
             RetVal.Text = "FALSE"
         End If
 
-        Marshal.FreeBSTR(bpDriverDescBSTR)
-        Marshal.FreeBSTR(bpProviderNameBSTR)
-        Marshal.FreeBSTR(bpDriverDateBSTR)
-        Marshal.FreeBSTR(bpDriverVersionBSTR)
     End Sub
 
     '' 結果コールバック関数のDelegate

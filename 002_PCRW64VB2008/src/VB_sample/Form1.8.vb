@@ -253,11 +253,8 @@ Partial Class Form1
 		' were cleared before the call.
 		If ret = 0 Then
 			scrCOMSTS.Text = ConvertAnsiBSTRToString(bpCOMSTS)
-			DeleteAnsiBSTR(bpCOMSTS)
 			scrERRSEN.Text = ConvertAnsiBSTRToString(bpERRSEN)
-			DeleteAnsiBSTR(bpERRSEN)
 			scrResDATA.Text = ConvertAnsiBSTRToString(bpResDATA)
-			DeleteAnsiBSTR(bpResDATA)
 			ToolTip1.SetToolTip(scrResDATA, scrResDATA.Text)
 		End If
 
@@ -432,9 +429,6 @@ Partial Class Form1
 		rrResDATA.Text = sResDATA
 		ToolTip1.SetToolTip(rrResDATA, sResDATA)
 
-		Marshal.FreeBSTR(bpResDATA)
-		Marshal.FreeBSTR(bpCOMSTS)
-		Marshal.FreeBSTR(bpERRSEN)
 
 		DisplayResult(ret, ReceiveResponse.Text)
 	End Sub

@@ -25,7 +25,6 @@ Partial Friend Class Form1
         strResultData = ConvertAnsiBSTRToString(bpResDATA)
         DeleteAnsiBSTR(bpResDATA)
 
-        Marshal.FreeBSTR(bpResDATA)
 
         rdResData.Text = strResultData
         i = 1
@@ -105,7 +104,7 @@ Partial Friend Class Form1
         iRtyCnt = CShort(Val(sdrrRetryCount.Text))
         ' Integer.Parse throws FormatException on empty or non-numeric text, while the Val calls
         ' around it return 0. CShort(Val(...)) still throws OverflowException above 32767.
-        lTimeOut = Integer.Parse(sdbccTimeOut.Text)
+        lTimeOut = Integer.Parse(sdrrTimeOut.Text)
         iDSRCheck = CShort(Val(sdrrDSRCheck.Text))
         SendData = sdrrSendData.Text
         iDataLength = CShort(Val(sdrrSendDataLen.Text))
@@ -136,7 +135,6 @@ Partial Friend Class Form1
         strResultData = ConvertAnsiBSTRToString(bpResDATA)
         DeleteAnsiBSTR(bpResDATA)
 
-        Marshal.FreeBSTR(bpResDATA)
         sdrrResData.Text = strResultData
         Me.ToolTip1.SetToolTip(sdrrResData, strResultData)
 
@@ -205,9 +203,6 @@ Partial Friend Class Form1
         Me.CallCrwFunction(New CrwSendDataBCCFunction(iPortNo, iACKCount, iRtyCnt, lTimeOut, iDSRCheck, lpData, iDataLength, New CrwFunction.CrwFunctionResultHandler(AddressOf crwSendDataBCCResultInvoker)))
         Me.SendDataBCC.Enabled = True
 
-        '[メモリの解放]
-        'Pointerの解放
-        Marshal.FreeHGlobal(lpData)
 
     End Sub
 
@@ -218,6 +213,7 @@ Partial Friend Class Form1
     Public Sub crwSendDataBCCResult(ByVal ret As Short, ByRef UnmanagedBuff As IntPtr, ByRef lpDataLength As Short)
         LbRetValue.Text = "ReturnValue: " & """" & Me.SendDataBCC.Text & """"
         Me.DisplayResult(CShort(ret), Me.SendDataBCC.Text)
+        Marshal.FreeHGlobal(UnmanagedBuff)
 
         ' Follow-up steps run only after a successful send. Any non-zero return stops once the
         ' result is shown.
@@ -247,9 +243,9 @@ Partial Friend Class Form1
                 Me.SSTab1.SelectedIndex = 3
                 ReceiveBinaryData.Enabled = False
 
-                If Val(Me.TxtTimeSendData.Text) <> 0 Then
+                If Val(Me.TxtTimeSendDataBCC.Text) <> 0 Then
 
-                    PauseTimems = Val(Me.TxtTimeSendData.Text) / 1000
+                    PauseTimems = Val(Me.TxtTimeSendDataBCC.Text) / 1000
 
                     Pause(PauseTimems)
 
@@ -372,7 +368,6 @@ Partial Friend Class Form1
         ' Read the reply before releasing the BSTR; the pointer can't be used after that.
         strResultData = ConvertAnsiBSTRToString(bpResData)
         DeleteAnsiBSTR(bpResData)
-        Marshal.FreeBSTR(bpResData)
 
         rdbccResData.Text = strResultData
         Me.ToolTip1.SetToolTip(rdbccResData, strResultData)
@@ -398,7 +393,7 @@ Partial Friend Class Form1
 
         Dim iPortNo As Short
 
-        iPortNo = CShort(Val(rbdPortNo.Text))
+        iPortNo = CShort(Val(crxbcPortNo.Text))
 
         RetMsgInitialize()
 
@@ -517,7 +512,7 @@ Partial Friend Class Form1
 
             ElseIf OpSendBinaryDataQR(2).Checked = True Then
 
-                Me.SSTab1.SelectedIndex = 3
+                Me.SSTab1.SelectedIndex = 4
 
                 SetCommEventProc.Enabled = False
 
