@@ -26,7 +26,7 @@ Partial Friend Class Form1
 		data_bit = opDataBit.Text
 		' Only the first character of the parity choice is passed. For example, "Even" becomes
 		' "E".
-		parity = Left(opParity.Text, 1)
+		parity = Microsoft.VisualBasic.Left(opParity.Text, 1)
 		
 		' The button is greyed out while the blocking call runs and re-enabled before the result
 		' is shown.

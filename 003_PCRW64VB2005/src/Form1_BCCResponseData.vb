@@ -4,22 +4,6 @@ Partial Friend Class Form1
 	Inherits System.Windows.Forms.Form
 
 
-    'PCARDRW64.DLLの関数定義
-    '********************************************************************************************
-    '（説明）ポートクローズ
-    <DllImport("PCardRW64.dll", EntryPoint:="crwClosePort")>
-    Private Shared Function crwClosePort(ByVal iPortNo As Short) As Short
-    End Function
-    '*************************************************************************************************************
-    '（説明）レスポンスイベントECHO機器接続用コールバック関数
-    '（説明）レスポンスイベントコールバック用関数の定義
-    <DllImport("PCardRW64.dll", EntryPoint:="crwSetResponseEventProc")>
-    Private Shared Function crwSetResponseEventProc(ByVal iPortNo As Short, ByVal iRecMode As Short, ByVal lTimeOut As Integer, ByVal pResponseEventProc As ResponseEventDelegate, ByVal pParam As Integer, ByVal lEvent As Integer) As Short
-    End Function
-
-    '*********************************************************************************************
-
-
     Public Sub RetMsgInitialize()
         RetVal.Text = ""
         RetMsg.Text = ""
@@ -121,17 +105,17 @@ Partial Friend Class Form1
         Dim i As Single
         Dim StartTime As Single
         ' Timer counts seconds since midnight and falls back to 0 at midnight.
-        StartTime = Timer
+        StartTime = Microsoft.VisualBasic.DateAndTime.Timer
         i = StartTime + NumSecs
         Do
             Application.DoEvents()
             ' After midnight the target moves back one day: start 86399.5 and NumSecs 2 give a
             ' target of 86401.5, which becomes 1.5. Once shifted, the target is below StartTime,
             ' so the shift happens only once.
-            If StartTime > Timer And StartTime <= i Then
+            If StartTime > Microsoft.VisualBasic.DateAndTime.Timer And StartTime <= i Then
                 i = i - 86400
             End If
-        Loop Until Timer >= i
+        Loop Until Microsoft.VisualBasic.DateAndTime.Timer >= i
     End Sub
     ''' <summary>
     ''' Response callback for crwSetResponseEventProc. Each case matches one exact event value, so a
