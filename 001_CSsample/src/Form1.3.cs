@@ -11,9 +11,28 @@ namespace CS_sample
         /// One slot per port number, so port numbers from 0 to 255 index these arrays directly;
         /// anything outside that range throws.
         /// </summary>
-        public static bool[] portflag = new bool[256];				//開いているポートの状態を保存
-        public static int    portcount=0;
-        public static byte[] CommEventFlag = new byte[256];
+        public bool[] portflag = new bool[256];				//開いているポートの状態を保存
+        public int    portcount=0;
+        public byte[] CommEventFlag = new byte[256];
+
+        private Worker myWorker1;
+        private Worker myWorker2;
+        private Worker myWorker3;
+        public CallBack myCallBack;
+        public CallBack3 myCallBack3;
+
+        const int EVT_CRW_RLSD = 0x4000;
+        const int EVT_CRW_BREAK = 0x8000;
+        const int EVT_CRW_RING = 0x10000;
+
+        [DllImport("PCardRW64.dll", EntryPoint = "crwClosePort")]
+        private static extern Int16 crwClosePort(Int16 iPortNo);
+        [DllImport("OleAut32.dll", EntryPoint = "SysAllocStringByteLen", ExactSpelling = true, CharSet = CharSet.Ansi)]
+        private static extern IntPtr SysAllocStringByteLen(string sz, int len);
+        [DllImport("OleAut32.dll", EntryPoint = "SysStringByteLen", ExactSpelling = true, CharSet = CharSet.Ansi)]
+        private static extern int SysStringByteLen(IntPtr bstr);
+        [DllImport("Kernel32.dll", EntryPoint = "lstrlenA", ExactSpelling = true, CharSet = CharSet.Ansi)]
+        private static extern int lstrlenA(string sz);
 
         /// <summary>
         /// The result handler delegates below mirror the native calls' outputs; ret is the native

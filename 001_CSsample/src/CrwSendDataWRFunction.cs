@@ -1,0 +1,40 @@
+using System;
+using System.Runtime.InteropServices;
+
+namespace CS_sample
+{
+	/// <summary>
+	/// crwSendDataWR関数のラッパークラス
+	/// </summary>
+	internal class CrwSendDataWRFunction : CrwFunction
+	{
+		[DllImport("PCardRW64.dll")]
+		private static extern Int16 crwSendDataWR(Int16 iPortNo, UInt32 lTimeOut, Int16 iDSRCheck, IntPtr lpData, Int16 iDataLength);
+
+		public Int16 _ret = 0;
+		public Int16 _iPortNo;
+		public UInt32 _lTimeOut;
+		public Int16 _iDSRCheck;
+		public byte[] _lpData;
+		public Int16 _iDataLength;
+
+		public CrwSendDataWRFunction(Int16 iPortNo, UInt32 lTimeOut, Int16 iDSRCheck, string lpData, Int16 iDataLength, CrwFunctionResultHandler crwFunctionResultHandler)
+			: base(crwFunctionResultHandler)
+		{
+			this._iPortNo = iPortNo;
+			this._lTimeOut = lTimeOut;
+			this._iDSRCheck = iDSRCheck;
+			// ANSIのバイト列で保持し、Workerが呼び出すまで残す
+			this._lpData = System.Text.Encoding.Default.GetBytes(lpData);
+			this._iDataLength = iDataLength;
+		}
+
+		protected unsafe override void DoCall()
+		{
+			fixed (byte* p = _lpData)
+			{
+				_ret = crwSendDataWR(_iPortNo, _lTimeOut, _iDSRCheck, (IntPtr)p, _iDataLength);
+			}
+		}
+	}
+}
