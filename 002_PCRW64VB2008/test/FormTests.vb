@@ -106,6 +106,7 @@ Public Class FormTests
     End Sub
     <Fact>
     Public Sub LogComboWritesLoggingAndOffersRestart()
+        form.CmbLog.SelectedIndex = 0
         form.CmbLog.SelectedIndex = 3
         Box("LOG設定")
         Assert.Contains("Logging=2" & vbCrLf, IO.File.ReadAllText(IniPath))

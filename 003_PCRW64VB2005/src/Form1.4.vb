@@ -429,8 +429,8 @@ Partial Friend Class Form1
 		
 		Call RetMsgInitialize()
 		
-		portNo = Val(rrPortNo.Text)
-		dsrChk = Val(rrDSRCheck.Text)
+		portNo = Val(rdPortNo.Text)
+		dsrChk = Val(DSRCheck.Text)
 		
 		ReceiveData.Enabled = False
 		rc = crwReceiveData(portNo, dsrChk, c_r_e_s_d_a_t_a, dataLen)
@@ -470,7 +470,7 @@ Partial Friend Class Form1
 		Call RetMsgInitialize()
 		portNo = Val(sdrrPortNo.Text)
 		retryCount = Val(sdrrRetryCount.Text)
-		timeOut = Val(sdbccTimeOut.Text)
+		timeOut = Val(sdrrTimeOut.Text)
 		dsrChk = Val(sdrrDSRCheck.Text)
 		sendData = sdrrSendData.Text
 		dataLen = Val(sdrrSendDataLen.Text)
@@ -539,8 +539,8 @@ Partial Friend Class Form1
 			ElseIf _OpSendDataBCC_2.Checked Then
 				SSTab1.SelectedIndex = 3
 				ReceiveBinaryData.Enabled = False
-				If Val(TxtTimeSendData.Text) <> 0 Then
-					PauseTimems = Val(TxtTimeSendData.Text) / 1000
+				If Val(TxtTimeSendDataBCC.Text) <> 0 Then
+					PauseTimems = Val(TxtTimeSendDataBCC.Text) / 1000
 					Call Pause(PauseTimems)
 				End If
 				Call ReceiveBinaryData_Click(ReceiveBinaryData, New System.EventArgs())

@@ -9,7 +9,7 @@ Partial Friend Class Form1
 
 #Region " Draw Send Data "
     Public Sub ComRXBufferClear_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ComRXBufferClear.Click
-        Dim PortNo As Short = CShort(Val(rdbccPortNo.Text))
+        Dim PortNo As Short = CShort(Val(crxbcPortNo.Text))
         Dim RetVal As Short
 
         RetMsgInitialize()

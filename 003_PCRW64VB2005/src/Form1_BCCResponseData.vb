@@ -202,6 +202,11 @@ Partial Friend Class Form1
         Dim iRet As Short = 0
         Dim answer As Short
         On Error Resume Next
+        ' The library raises this on its own thread; the controls are handled on the window's thread.
+        If InvokeRequired Then
+            BeginInvoke(New CommEventDelegate(AddressOf CommEvent), iPortNo, lBufferLen, lEvent, pParam)
+            Return 0
+        End If
         Select Case lEvent
             Case 1
                 With Me
