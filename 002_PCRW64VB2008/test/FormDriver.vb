@@ -1,0 +1,91 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+' Drives a program's Form1 from its controls as a user does, and closes the message boxes it raises.
+Public MustInherit Class FormDriver
+    Implements IDisposable
+
+    ' Where Form1_Load puts the INI file: beside the running program.
+    Protected Shared ReadOnly IniPath As String = IO.Path.Combine(Application.StartupPath, "PCardRW64.ini")
+    Private ReadOnly window As Form
+    Private ReadOnly boxes As New List(Of String)
+    Private ReadOnly closer As Threading.Thread
+    Private closing As Boolean
+
+    Protected Sub New(ByVal form As Form)
+        window = form
+        form.Show()
+        Application.DoEvents()
+        closer = New Threading.Thread(AddressOf CloseMessageBoxes)
+        closer.IsBackground = True
+        closer.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        window.Close()
+        closing = True
+        closer.Join()
+    End Sub
+
+    ' Reads and closes every message box as soon as it shows, whichever thread opened it.
+    Private Sub CloseMessageBoxes()
+        Dim seen As New List(Of Form)
+        Do Until closing
+            For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                If f.GetType().Name = "MessageBoxForm" AndAlso Not seen.Contains(f) AndAlso f.IsHandleCreated Then
+                    seen.Add(f)
+                    SyncLock boxes
+                        boxes.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                    End SyncLock
+                    f.BeginInvoke(New MethodInvoker(AddressOf f.Close))
+                End If
+            Next
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+    ' Pumps the form's messages until the condition holds.
+    Protected Sub Await(ByVal condition As Func(Of Boolean))
+        Dim until As Date = Now.AddSeconds(10)
+        Do Until condition() OrElse Now > until
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+        Assert.True(condition(), "timed out")
+    End Sub
+
+    ' Clicks a button on its tab page, as a user can only click what is shown.
+    Protected Sub Press(ByVal button As Button)
+        Dim page As Control = button
+        Do Until page Is Nothing OrElse TypeOf page Is TabPage
+            page = page.Parent
+        Loop
+        If page IsNot Nothing Then DirectCast(page.Parent, TabControl).SelectedTab = DirectCast(page, TabPage)
+        button.PerformClick()
+    End Sub
+
+    ' Clicks a button and waits for the return value of its call.
+    Protected Function Click(ByVal button As Button) As String
+        Dim label As Control = window.Controls.Find("LbRetValue", True)(0)
+        Dim retVal As Control = window.Controls.Find("RetVal", True)(0)
+        Press(button)
+        Await(Function() label.Text.Contains(button.Text) AndAlso retVal.Text <> "")
+        Return retVal.Text
+    End Function
+
+    ' Waits for a message box whose text holds the given part.
+    Protected Function Box(ByVal part As String) As String
+        Dim found As String = Nothing
+        Await(Function()
+                  SyncLock boxes
+                      found = boxes.FirstOrDefault(Function(b) b.Contains(part))
+                  End SyncLock
+                  Return found IsNot Nothing
+              End Function)
+        Return found
+    End Function
+
+    Protected Sub OpenPort(ByVal port As Integer)
+        window.Controls.Find("opPortNo", True)(0).Text = CStr(port)
+        Assert.Equal("0", Click(DirectCast(window.Controls.Find("OpenPort", True)(0), Button)))
+    End Sub
+End Class
