@@ -231,6 +231,7 @@ Public Class FormTests
         OpenPort(2)
         form.sdData.Text = "ABC"
         Assert.Equal("0", Click(form.SendDataWR))
+        form.rbdPortNo.Text = "1"
         Assert.Equal("0", Click(form.ComRXBufferClear))
         Assert.Equal("110", Click(form.ReceiveData))
     End Sub
