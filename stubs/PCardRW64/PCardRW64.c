@@ -36,9 +36,8 @@ typedef struct Ev { struct Ev *next; int port, kind, ev, len; } Ev;
 static Port ports[NPORT + 1];
 static pthread_mutex_t mu = PTHREAD_MUTEX_INITIALIZER;
 static pthread_cond_t cv = PTHREAD_COND_INITIALIZER;   /* receive buffer / responses / open state changed */
-static pthread_cond_t ecv = PTHREAD_COND_INITIALIZER;  /* event queue not empty */
 static Ev *eh, *et;
-static pthread_once_t once = PTHREAD_ONCE_INIT;
+static int evrun;  /* an event thread runs only while events are queued */
 
 /* ---- BSTR: [4-byte byte length][bytes][2 zero bytes], pointer after the length ---- */
 static BSTR mkbstr(const void *p, int n)
@@ -152,8 +151,7 @@ static void *evthread(void *a)
 {
     (void)a;
     pthread_mutex_lock(&mu);
-    for (;;) {
-        while (!eh) pthread_cond_wait(&ecv, &mu);
+    while (eh) {
         Ev e = *eh;
         free(eh);
         eh = e.next;
@@ -192,13 +190,9 @@ static void *evthread(void *a)
         }
         pthread_mutex_lock(&mu);
     }
+    evrun = 0;
+    pthread_mutex_unlock(&mu);
     return NULL;
-}
-static void startev(void)
-{
-    pthread_t th;
-    pthread_create(&th, NULL, evthread, NULL);
-    pthread_detach(th);
 }
 static void post(Port *p, int kind, int ev)
 {
@@ -206,7 +200,11 @@ static void post(Port *p, int kind, int ev)
     e->port = (int)(p - ports); e->kind = kind; e->ev = ev; e->len = p->rxn;
     if (et) et->next = e; else eh = e;
     et = e;
-    pthread_cond_signal(&ecv);
+    if (!evrun) {
+        pthread_t th;
+        evrun = !pthread_create(&th, NULL, evthread, NULL);
+        if (evrun) pthread_detach(th);
+    }
 }
 
 /* the device echoes what it received; a registered BCC procedure gets a complete frame, else EV_RXCHAR */
@@ -273,7 +271,6 @@ short crwOpenPort(short iPortNo, int lBaudRate, const char *lpDataBit, const cha
     if (iPortNo < 1 || iPortNo > NPORT || !okrate || !lpDataBit || !lpParity
         || (lpDataBit[0] != '7' && lpDataBit[0] != '8') || !strchr("NEO", lpParity[0]) || !lpParity[0])
         return ERR_PARAM;
-    pthread_once(&once, startev);
     pthread_mutex_lock(&mu);
     Port *p = &ports[iPortNo];
     if (p->open) RET(1);
