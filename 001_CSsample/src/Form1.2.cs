@@ -252,9 +252,9 @@ namespace CS_sample
 				}
 			}
 
-			myCallBack = new CallBack(crwReceiveDataBCCEventProc);
+			myCallBack2 = new CallBack(crwReceiveDataBCCEventProc);
 			if(bccEntry.Checked == true){
-				CallCrwFunction(new CrwSetReceiveDataBCCEventProcFunction(iPortNo, iAckResult, lTimeOut,  myCallBack , lCallBackData , lEvent, new CrwFunction.CrwFunctionResultHandler(crwSetReceiveDataBCCEventProcResultInvoker)));
+				CallCrwFunction(new CrwSetReceiveDataBCCEventProcFunction(iPortNo, iAckResult, lTimeOut,  myCallBack2 , lCallBackData , lEvent, new CrwFunction.CrwFunctionResultHandler(crwSetReceiveDataBCCEventProcResultInvoker)));
 			}else{
 				CallCrwFunction(new CrwSetReceiveDataBCCEventProcFunction(iPortNo, iAckResult, lTimeOut,  null , lCallBackData , lEvent, new CrwFunction.CrwFunctionResultHandler(crwSetReceiveDataBCCEventProcResultInvoker)));
 			}
@@ -375,16 +375,21 @@ namespace CS_sample
 
 		/// <summary>
 		/// This is an instance method that touches controls and calls click handlers directly.
-		/// Which option is checked decides whether it only reports the event or starts the matching
-		/// receive and switches tabs.
+		/// Which option is checked decides whether an EVT_CRW_RXCHAR is only reported or starts the
+		/// matching receive and switches tabs; other events are reported.
 		/// </summary>
 		private int crwCallBackCommEventProc(short iPortNo, int lBufferLength, int lEvent, int pParam ){
+			// The library raises this on its own thread; the controls are handled on the window's thread.
+			if (InvokeRequired){
+				BeginInvoke(new CallBack3(crwCallBackCommEventProc), iPortNo, lBufferLength, lEvent, pParam);
+				return 0;
+			}
 			string Msg;
 			string iPortNoMsg = iPortNo.ToString();
 			string lEventMsg = lEvent.ToString();
 			string lBufferLengthMsg = lBufferLength.ToString();
 
-			if (OpEVT_RXCHAR_Return.Checked == true){
+			if (OpEVT_RXCHAR_Return.Checked == true || lEvent != 1){
 				// 戻り処理を表示
 				Msg = "iPortNo = " + iPortNoMsg + " lEvent = " + lEventMsg + " iDataLength = " + lBufferLengthMsg;
 				MessageBox.Show(Msg,"CallBack結果");

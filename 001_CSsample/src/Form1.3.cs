@@ -19,6 +19,7 @@ namespace CS_sample
         private Worker myWorker2;
         private Worker myWorker3;
         public CallBack myCallBack;
+        public CallBack myCallBack2;
         public CallBack3 myCallBack3;
 
         const int EVT_CRW_RLSD = 0x4000;

@@ -57,6 +57,10 @@ namespace CS_sample
             this.cepPortNo.SelectedIndex = 0;
             this.sdbccPortNo.SelectedIndex = 0;
             this.rdbccPortNo.SelectedIndex = 0;
+            this.crxbcPortNo.SelectedIndex = 0;
+            this.bccPortNo.SelectedIndex = 0;
+            this.pidsPortNo.SelectedIndex = 0;
+            this.ibbsPortNo.SelectedIndex = 0;
             this.opBaudRate.SelectedIndex = 2; // ポートの設定: ボーレート
             this.opDataBit.SelectedIndex = 1;  //ポートの設定: データビット長
             this.opParity.SelectedIndex = 1;   // ポートの設定: パリティ
@@ -152,7 +156,7 @@ namespace CS_sample
                     CmbLog.SelectedIndex = 3;
                     break;
                 case "3":
-                    CmbLog.SelectedIndex = 0;
+                    CmbLog.SelectedIndex = 4;
                     break;
                 default:
                     //文字列が存在しない場合 
@@ -476,7 +480,7 @@ namespace CS_sample
             Int16 iDSRCheck = System.Int16.Parse(this.scrDSRCheck.Text);         // DSRCheckのチェック
             Int16 iCmCodeLen;
             string sCmCode = this.scrCmdCode.Text;
-            string sCmParam = this.scrCmdParam.SelectedText;
+            string sCmParam = this.scrCmdParam.Text;
             // The length comes from the whole text and is cast to Int16.
             iCmCodeLen = (Int16)this.scrCmdParam.TextLength;   //コマンドパラメータの文字列長の取得
             IntPtr pbpCOMSTS = ConvertStringToAnsiBSTR("");                                // 可変長サイズのメモリ領域のアドレスの取得
@@ -535,7 +539,7 @@ namespace CS_sample
             
             Int16 iCmCodeLen; 
             string sCmCode = this.scCmdCode.Text;
-            string sCmParam = this.scCmdParam.SelectedText;
+            string sCmParam = this.scCmdParam.Text;
             iCmCodeLen = (Int16)this.scCmdParam.TextLength;    //コマンドパラメータの文字列長の取得
             CallCrwFunction(new CrwSendCommandFunction(iPortNo, lTimeOut, iDSRCheck, sCmCode, sCmParam, iCmCodeLen, crwSendCommandResultInvoker));  // 非同期と同期処理を分けて実行
         }
@@ -888,6 +892,7 @@ namespace CS_sample
             {
                 // 指定したミリ秒数、現在のスレッドを中断する
                 Thread.Sleep(nTime);
+                this.bccEntry.Checked = true;
                 SetReceiveDataBCCEventProc_Click(null, null);
                 SSTab1.SelectedTab = tabPage5;
             }
@@ -993,8 +998,7 @@ namespace CS_sample
             // ===== 戻り値とエラー情報等をクリアする   =====
             RefreshMsg();
 
-            // The buffer clear takes its port from the ReceiveDataBCC port box.
-            Int16 iPortNo = System.Int16.Parse(this.rdbccPortNo.Text);    // ポート番号
+            Int16 iPortNo = System.Int16.Parse(this.crxbcPortNo.Text);    // ポート番号
             CallCrwFunction(new CrwComRXBufferClearFunction(iPortNo, crwComRXBufferClearResultInvoker));  // 非同期と同期処理を分けて実行
         }
         private void crwComRXBufferClearResult(Int16 ret)
