@@ -21,6 +21,8 @@ Public MustInherit Class FormDriver
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        ' A message box shown from another thread disables the window, and Mono then ignores Close.
+        Await(Function() window.Enabled)
         window.Close()
         closing = True
         closer.Join()
@@ -30,7 +32,13 @@ Public MustInherit Class FormDriver
     Private Sub CloseMessageBoxes()
         Dim seen As New List(Of Form)
         Do Until closing
-            For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+            Dim forms As Form() = {}
+            Try
+                forms = Application.OpenForms.Cast(Of Form).ToArray()
+            Catch ex As InvalidOperationException
+                ' Another thread opened or closed a form while the list was read: read it again.
+            End Try
+            For Each f As Form In forms
                 If f.GetType().Name = "MessageBoxForm" AndAlso Not seen.Contains(f) AndAlso f.IsHandleCreated Then
                     seen.Add(f)
                     SyncLock boxes
