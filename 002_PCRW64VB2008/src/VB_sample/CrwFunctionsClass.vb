@@ -361,9 +361,8 @@ Public Class CrwSendDataQRFunction
         _iPortNo = iPortNo
         _lTimeOut = lTimeOut
         _iDSRCheck = iDSRCheck
-        ' The pointer and the length are taken as the caller passes them.
-        _lpData = CType(CLng(lpData), IntPtr)
-        _iDataLength = CShort(CInt(iDataLength))
+        _lpData = lpData
+        _iDataLength = iDataLength
     End Sub
 
     Public Overloads Overrides Sub DoCall()
