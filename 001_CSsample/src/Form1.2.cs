@@ -517,8 +517,7 @@ namespace CS_sample
 			}
 		}
 		/// <summary>
-		/// Stops the three workers first. Environment.Exit then ends the process even if other
-		/// threads are still running.
+		/// Stops the three workers first. Application.Exit then lets Application.Run return.
 		/// </summary>
 		private void Form1_FormClosed(object sender, System.Windows.Forms.FormClosedEventArgs e){
 			// マルチスレッドクラス終了
@@ -526,7 +525,7 @@ namespace CS_sample
 			myWorker2.TerminateThread();
 			myWorker3.TerminateThread();
 			// アプリケーションそのものを終了させる
-			Environment.Exit(0);
+			Application.Exit();
 		}
 
 		/// <summary>

@@ -27,6 +27,7 @@ namespace CS_sample
 
             //スレッド生成
             _Thread = new System.Threading.Thread(ThreadRun);
+            _Thread.IsBackground = true;
             // The thread starts before the name is assigned, so the name may still be null if read
             // from the loop.
             _Thread.Start();
