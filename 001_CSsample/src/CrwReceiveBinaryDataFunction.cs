@@ -32,9 +32,9 @@ namespace CS_sample
 			this._iPortNo = iPortNo;
 			this._lTimeOut = lTimeOut;
 			this._iDSRCheck = iDSRCheck;
-			// The passed lpData pointer is ignored; results always land in this fresh 1024-byte
-			// array (0x400).
-			this._lpData = new byte[0x400];
+			// The passed lpData pointer is ignored; results always land in this fresh array of
+			// 1024 bytes (0x400), or of the requested length when that is larger.
+			this._lpData = new byte[Math.Max(0x400, (int)iDataLength)];
 			this._iDataLength = iDataLength;
 			// Only the value of piDataLength is copied; the caller's variable is not updated, so
 			// read _piDataLength after Call.
@@ -46,13 +46,13 @@ namespace CS_sample
 		/// </summary>
 		protected unsafe override void DoCall()
 		{
-			// The native call writes into this pinned scratch buffer, which must hold at least
-			// _iDataLength bytes or the DLL may overrun it.
-			byte[] cardn  = new byte[0x400];
+			// The native call writes into this pinned scratch buffer, which holds at least
+			// _iDataLength bytes.
+			byte[] cardn  = new byte[_lpData.Length];
 			fixed (byte* c = cardn)
 			{
 				_ret = crwReceiveBinaryData(_iPortNo, _lTimeOut, _iDSRCheck, c, _iDataLength, ref _piDataLength);
-				// All 1024 bytes are copied regardless of the received length; bytes past
+				// The whole buffer is copied regardless of the received length; bytes past
 				// _piDataLength are leftover zeros.
 				for (int i = 0; i < _lpData.GetLength(0) ; i++) { _lpData[i] = cardn[i]; }
 			}

@@ -26,9 +26,9 @@ namespace CS_sample
 			this._lTimeOut = lTimeOut;
 			this._iDSRCheck = iDSRCheck;
 			this._iCTSCheck = iCTSCheck;
-			// 呼出し元のバッファ(stackalloc 1024バイト)はここで写す
-			this._lpData = new byte[0x400];
-			Marshal.Copy((IntPtr)lpData, this._lpData, 0, 0x400);
+			// 呼出し元のバッファ(stackalloc 0x7FFFバイト)はここで写す
+			this._lpData = new byte[Math.Max(0x400, (int)iDataLength)];
+			Marshal.Copy((IntPtr)lpData, this._lpData, 0, this._lpData.Length);
 			this._iDataLength = iDataLength;
 		}
 

@@ -172,8 +172,8 @@ namespace CS_sample
 			}
 
 			// Kept in a field so the delegate stays reachable after this handler returns, for as
-			// long as the registration can still call it.
-			myCallBack = new CallBack(crwResponseEventProc);
+			// long as the registration can still call it; one delegate serves every port.
+			myCallBack = myCallBack ?? new CallBack(crwResponseEventProc);
 			if(repEntry.Checked == true){
 				CallCrwFunction(new CrwSetResponseEventProcFunction(iPortNo, iRecMode, lTimeOut,  myCallBack , lCallBackData , lEvent,  new CrwFunction.CrwFunctionResultHandler(crwSetResponseEventProcResultInvoker)));
 			}else{
@@ -252,7 +252,7 @@ namespace CS_sample
 				}
 			}
 
-			myCallBack2 = new CallBack(crwReceiveDataBCCEventProc);
+			myCallBack2 = myCallBack2 ?? new CallBack(crwReceiveDataBCCEventProc);
 			if(bccEntry.Checked == true){
 				CallCrwFunction(new CrwSetReceiveDataBCCEventProcFunction(iPortNo, iAckResult, lTimeOut,  myCallBack2 , lCallBackData , lEvent, new CrwFunction.CrwFunctionResultHandler(crwSetReceiveDataBCCEventProcResultInvoker)));
 			}else{
@@ -342,7 +342,7 @@ namespace CS_sample
 				}
 			}
 
-			myCallBack3 = new CallBack3(crwCallBackCommEventProc);
+			myCallBack3 = myCallBack3 ?? new CallBack3(crwCallBackCommEventProc);
 			if(cepEntry.Checked == true){
 				CallCrwFunction(new CrwSetCommEventProcFunction(iPortNo,  myCallBack3 ,lBufferLength, lEvent, new CrwFunction.CrwFunctionResultHandler(crwSetCommEventProcResultInvoker)));
 			}else{

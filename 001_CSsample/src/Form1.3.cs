@@ -154,12 +154,10 @@ namespace CS_sample
             WritePrivateProfileString(strSection, strEntry, strVal, m_strIniFilNam);
         }
         /// <summary>
-        /// The strDefault argument is overwritten with an empty string, so callers always get an
-        /// empty result for a missing entry whatever they pass.
+        /// A missing entry gives strDefault.
         /// </summary>
         public string ReadIni(string strSection, string strEntry, string strDefault)
         {
-            strDefault = "";
             // Values longer than 255 characters are truncated, because the buffer capacity passed
             // to Win32 includes the terminating null.
             StringBuilder sbfBuff = new StringBuilder(BUFF_LEN);

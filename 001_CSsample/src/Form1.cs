@@ -1025,10 +1025,10 @@ namespace CS_sample
         // ****************************************************************************
         private unsafe void SendBinaryDataQR_Click(object sender, System.EventArgs e)
         {
-            // This is a 1024-byte buffer on this method's stack, so it lasts only until the method
-            // returns. Each pair of hex characters fills one byte, so at most 2048 hex characters
-            // fit.
-            byte* pbSendData = stackalloc byte[1024];       //バッファ(出力用)
+            // This buffer is on this method's stack, so it lasts only until the method returns.
+            // Each pair of hex characters fills one byte; it holds the longest text the box takes
+            // and any Int16 length.
+            byte* pbSendData = stackalloc byte[0x7FFF];       //バッファ(出力用)
 
             // ===== 戻り値とエラー情報等をクリアする   =====
             RefreshMsg();
