@@ -24,7 +24,7 @@ Public MustInherit Class BaseLib
     End Sub
 
     Public Shared Function GetDebugLogString() As String
-        Return BaseLib.GetDebugLogString(2)
+        Return BaseLib.GetDebugLogString(3)
     End Function
 
     Public Shared Function GetDebugLogString(ByVal Explain As String) As String
@@ -85,7 +85,8 @@ Public MustInherit Class BaseLib
         Dim buf As New System.Text.StringBuilder(255)
         Try
             hModule = LoadLibraryA(FileName)
-            Dim n As Integer = GetModuleFileNameA(hModule, buf, buf.Capacity)
+            ' A library that did not load leaves the path empty, so GetVersionInfo throws.
+            Dim n As Integer = If(hModule = IntPtr.Zero, 0, GetModuleFileNameA(hModule, buf, buf.Capacity))
         Catch ex As Exception
             BaseLib.ExceptionCatch(ex)
         Finally

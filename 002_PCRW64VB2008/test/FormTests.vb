@@ -169,6 +169,7 @@ Public Class FormTests
     Public Sub SendDataRRReturnsTheEcho()
         OpenPort(1)
         form.sdrrSendData.Text = "XYZ"
+        form.sdbccTimeOut.Text = "" ' another frame's box: the send takes its own timeout
         Assert.Equal("0", Click(form.SendDataRR))
         Assert.Equal("XYZ", form.sdrrResData.Text)
         Assert.Equal("3", form.sdrrResDataLen.Text)
@@ -305,6 +306,14 @@ Public Class FormTests
         form._OpEVT_RXCHAR_Return_1.Checked = True
         form.cepEntry.Checked = True
         Assert.Equal("0", Click(form.SetCommEventProc))
+        ' Registering another port leaves port 1's procedure alive.
+        OpenPort(2)
+        Assert.Equal("0", Click(form.SetCommEventProc))
+        form.cepPortNo.Text = "1"
+        form.sdPortNo.Text = "1"
+        form.rdPortNo.Text = "1"
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         form.sdData.Text = "RX"
         Press(form.SendDataQR)
         Await(Function() form.rdResData.Text = "RX")

@@ -71,7 +71,7 @@ Partial Friend Class Form1
             ' The delegate is kept in form fields so it stays reachable after this handler
             ' returns, for as long as the form lives.
             CommEventCallBack = New CommEventDelegate(AddressOf CommEvent)
-            myCallBack3 = AddressOf CommEvent
+            If myCallBack3 Is Nothing Then myCallBack3 = AddressOf CommEvent
 
             ' The button is disabled only while CallCrwFunction runs, not until the result handler
             ' runs.
@@ -308,7 +308,9 @@ Partial Friend Class Form1
         iConvMode = CShort(Strings.Left(cahcConvMode.Text, 1))
         iCharCodeStr = _cahcQConvStr_0.Text
 
-        _cahcQConvStr_1.Text = ConvertAnsiBSTRToString(crwCharCodeConv(iConvMode, iCharCodeStr))
+        Dim bpConvStr As IntPtr = crwCharCodeConv(iConvMode, iCharCodeStr)
+        _cahcQConvStr_1.Text = ConvertAnsiBSTRToString(bpConvStr)
+        Marshal.FreeBSTR(bpConvStr)
 
 		CharCodeConv.Select()
 		CharCodeConv.Enabled = True
@@ -335,7 +337,9 @@ Partial Friend Class Form1
 		ConvMode = CShort(Strings.Left(JSJConvMode.Text, 1))
 		JISSJIS = _JSJQConvStr_0.Text
 
-        _JSJQConvStr_1.Text = ConvertAnsiBSTRToString(crwJISconvSJIS(ConvMode, JISSJIS))
+        Dim bpConvStr As IntPtr = crwJISconvSJIS(ConvMode, JISSJIS)
+        _JSJQConvStr_1.Text = ConvertAnsiBSTRToString(bpConvStr)
+        Marshal.FreeBSTR(bpConvStr)
 
 		JISconvSJIS.Select()
 		JISconvSJIS.Enabled = True
@@ -394,7 +398,7 @@ Partial Friend Class Form1
             SetReceiveDataBCCEventProc.Enabled = False
             ' The delegate is kept in form fields so it stays reachable after this handler
             ' returns.
-            myCallBack4 = AddressOf ReceiveDataBCCEvent
+            If myCallBack4 Is Nothing Then myCallBack4 = AddressOf ReceiveDataBCCEvent
             ReceiveDataBCCEventCallBack = New ReceiveDataBCCEventDelegate(AddressOf ReceiveDataBCCEvent)
             CallCrwFunction(New CrwSetReceiveDataBCCEventProcFunction(Val(bccPortNo.Text), _
                                     Val(bccACKRes.Text), Val(bccTimeOut.Text), _

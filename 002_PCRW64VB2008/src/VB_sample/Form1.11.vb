@@ -266,7 +266,7 @@ Partial Friend Class Form1
                     RetVal.Text = "" '非同期コマンドの正常終了時に空白になるまで監視する。
                     ' Stored in a form field rather than a local, so the delegate stays referenced
                     ' after this handler returns.
-                    ResponseEventCallBack = AddressOf crwResponseEventProc
+                    If ResponseEventCallBack Is Nothing Then ResponseEventCallBack = AddressOf crwResponseEventProc
                     ret = crwSetResponseEventProc(iPortNo, 0, 5000, ResponseEventCallBack, 0, -1)
                     'retCode取得
                     DisplayResult(ret)

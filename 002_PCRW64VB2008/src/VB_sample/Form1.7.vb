@@ -91,7 +91,7 @@ Partial Friend Class Form1
         RtlMoveMemory(pBuf, value, value.Length)
 
         Dim newEOD(0) As Byte
-        RtlMoveMemory(pBuf.ToInt32 + value.Length, newEOD, 1)
+        RtlMoveMemory(pBuf.ToInt64 + value.Length, newEOD, 1)
 
         ' The caller owns this HGlobal buffer and must release it with FreeHGlobal, for example
         ' through UnmanagedBufferToByteArray with Deallocate set to True.

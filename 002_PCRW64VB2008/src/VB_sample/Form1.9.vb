@@ -689,8 +689,8 @@ Partial Friend Class Form1
             ' The delegates are kept in form fields so they stay referenced for as long as native
             ' code may call back through them. A delegate held only in a local could be collected
             ' while still registered.
-            myCallBack = New CallBack(AddressOf ResponseEvent)
-            ResponseEventCallBack = New ResponseEventDelegate(AddressOf crwResponseEventProc)
+            If myCallBack Is Nothing Then myCallBack = New CallBack(AddressOf ResponseEvent)
+            If ResponseEventCallBack Is Nothing Then ResponseEventCallBack = New ResponseEventDelegate(AddressOf crwResponseEventProc)
             ' All single bits together sum to 16143, so CShort cannot overflow, and -1 passes
             ' through unchanged.
             Me.CallCrwFunction(New CrwSetResponseEventProcFunction(CShort(Val(repPortNo.Text)), CShort(Val(repRecMode.Text)), CInt(Val(repTimeOut.Text)), myCallBack, 0, CShort(lEventMask), New CrwFunction.CrwFunctionResultHandler(AddressOf crwSetResponseEventProcResultInvoker)))
