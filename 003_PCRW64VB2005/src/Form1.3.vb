@@ -66,7 +66,7 @@ Partial Friend Class Form1
         destination = Runtime.InteropServices.Marshal.AllocHGlobal(value.Length + 1)
         RtlMoveMemory(destination, value, CType(value.Length, UInt32))
         ' Writes the single zero byte directly after the copied data, at offset value.Length.
-        RtlMoveMemory(CType(destination.ToInt32 + value.Length, IntPtr), _
+        RtlMoveMemory(CType(destination.ToInt64 + value.Length, IntPtr), _
             New Byte(0) {}, 1)
         Return destination
     End Function

@@ -38,103 +38,103 @@ Partial Friend Class Form1
 		If rc = 0 Then
 			' Selects the entry in each tab's port list that matches the opened port. The match is
 			' numeric, so "3" and "03" both match.
-			For i = 0 To cpPortNo.Items.Count
+			For i = 0 To cpPortNo.Items.Count - 1
 				If Val(VB6.GetItemString(cpPortNo, i)) = CDbl(opPortNo.Text) Then
 					cpPortNo.SelectedIndex = i
 					Exit For
 				End If
 			Next 
-			For i = 0 To scrPortNo.Items.Count
+			For i = 0 To scrPortNo.Items.Count - 1
 				If Val(VB6.GetItemString(scrPortNo, i)) = CDbl(opPortNo.Text) Then
 					scrPortNo.SelectedIndex = i
 					Exit For
 				End If
 			Next 
-			For i = 0 To scPortNo.Items.Count
+			For i = 0 To scPortNo.Items.Count - 1
 				If Val(VB6.GetItemString(scPortNo, i)) = CDbl(opPortNo.Text) Then
 					scPortNo.SelectedIndex = i
 					Exit For
 				End If
 			Next 
-			For i = 0 To rrPortNo.Items.Count
+			For i = 0 To rrPortNo.Items.Count - 1
 				If Val(VB6.GetItemString(rrPortNo, i)) = CDbl(opPortNo.Text) Then
 					rrPortNo.SelectedIndex = i
 					Exit For
 				End If
 			Next 
-			For i = 0 To sdPortNo.Items.Count
+			For i = 0 To sdPortNo.Items.Count - 1
 				If Val(VB6.GetItemString(sdPortNo, i)) = CDbl(opPortNo.Text) Then
 					sdPortNo.SelectedIndex = i
 					Exit For
 				End If
 			Next 
-			For i = 0 To rdPortNo.Items.Count
+			For i = 0 To rdPortNo.Items.Count - 1
 				If Val(VB6.GetItemString(rdPortNo, i)) = CDbl(opPortNo.Text) Then
 					rdPortNo.SelectedIndex = i
 					Exit For
 				End If
 			Next 
-			For i = 0 To sbdqPortNo.Items.Count
+			For i = 0 To sbdqPortNo.Items.Count - 1
 				If Val(VB6.GetItemString(sbdqPortNo, i)) = CDbl(opPortNo.Text) Then
 					sbdqPortNo.SelectedIndex = i
 					Exit For
 				End If
 			Next 
-			For i = 0 To rbdPortNo.Items.Count
+			For i = 0 To rbdPortNo.Items.Count - 1
 				If Val(VB6.GetItemString(rbdPortNo, i)) = CDbl(opPortNo.Text) Then
 					rbdPortNo.SelectedIndex = i
 					Exit For
 				End If
 			Next 
-			For i = 0 To repPortNo.Items.Count
+			For i = 0 To repPortNo.Items.Count - 1
 				If Val(VB6.GetItemString(repPortNo, i)) = CDbl(opPortNo.Text) Then
 					repPortNo.SelectedIndex = i
 					Exit For
 				End If
 			Next 
-			For i = 0 To cepPortNo.Items.Count
+			For i = 0 To cepPortNo.Items.Count - 1
 				If Val(VB6.GetItemString(cepPortNo, i)) = CDbl(opPortNo.Text) Then
 					cepPortNo.SelectedIndex = i
 					Exit For
 				End If
 			Next 
-			For i = 0 To sdrrPortNo.Items.Count
+			For i = 0 To sdrrPortNo.Items.Count - 1
 				If Val(VB6.GetItemString(sdrrPortNo, i)) = CDbl(opPortNo.Text) Then
 					sdrrPortNo.SelectedIndex = i
 					Exit For
 				End If
 			Next 
-			For i = 0 To sdbccPortNo.Items.Count
+			For i = 0 To sdbccPortNo.Items.Count - 1
 				If Val(VB6.GetItemString(sdbccPortNo, i)) = CDbl(opPortNo.Text) Then
 					sdbccPortNo.SelectedIndex = i
 					Exit For
 				End If
 			Next 
-			For i = 0 To rdbccPortNo.Items.Count
+			For i = 0 To rdbccPortNo.Items.Count - 1
 				If Val(VB6.GetItemString(rdbccPortNo, i)) = CDbl(opPortNo.Text) Then
 					rdbccPortNo.SelectedIndex = i
 					Exit For
 				End If
 			Next 
-			For i = 0 To crxbcPortNo.Items.Count
+			For i = 0 To crxbcPortNo.Items.Count - 1
 				If Val(VB6.GetItemString(crxbcPortNo, i)) = CDbl(opPortNo.Text) Then
 					crxbcPortNo.SelectedIndex = i
 					Exit For
 				End If
 			Next 
-			For i = 0 To ibbsPortNo.Items.Count
+			For i = 0 To ibbsPortNo.Items.Count - 1
 				If Val(VB6.GetItemString(ibbsPortNo, i)) = CDbl(opPortNo.Text) Then
 					ibbsPortNo.SelectedIndex = i
 					Exit For
 				End If
 			Next 
-			For i = 0 To pidsPortNo.Items.Count
+			For i = 0 To pidsPortNo.Items.Count - 1
 				If Val(VB6.GetItemString(pidsPortNo, i)) = CDbl(opPortNo.Text) Then
 					pidsPortNo.SelectedIndex = i
 					Exit For
 				End If
 			Next 
-			For i = 0 To bccPortNo.Items.Count
+			For i = 0 To bccPortNo.Items.Count - 1
 				If Val(VB6.GetItemString(bccPortNo, i)) = CDbl(opPortNo.Text) Then
 					bccPortNo.SelectedIndex = i
 					Exit For

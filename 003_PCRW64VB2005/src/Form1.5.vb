@@ -172,7 +172,7 @@ Partial Friend Class Form1
 
         Try
             ' Alloocate unmanaged memory.
-            BufferPointr = Marshal.AllocHGlobal(4096) '4096bytes. 512!
+            BufferPointr = Marshal.AllocHGlobal(Math.Max(4096, CInt(Val(rbdResDataLen.Text)))) '4096bytes. 512!
 
             RetVal = crwReceiveBinaryData(CShort(Val(rbdPortNo.Text)), CInt(Val(rbdTimeOut.Text)), CShort(Val(rbdDSRCheck.Text)), BufferPointr, CShort(Val(rbdResDataLen.Text)), lpDataLen)
 
@@ -240,7 +240,7 @@ Partial Friend Class Form1
             ' The callback delegate is kept in a field, not a local, so it stays reachable while
             ' the library may still call it; a collected delegate would leave the library holding
             ' a dead function pointer.
-            ResponseEventCallBack = New ResponseEventDelegate(AddressOf ResponseEvent)
+            If ResponseEventCallBack Is Nothing Then ResponseEventCallBack = New ResponseEventDelegate(AddressOf ResponseEvent)
 
             'Call crwSetResponseEventProc Library DLL Function
             RetVal = crwSetResponseEventProc( _
@@ -300,7 +300,7 @@ Partial Friend Class Form1
             SetReceiveDataBCCEventProc.Enabled = False
             ' Kept in a field for the same reason as the response callback: the delegate must stay
             ' reachable while it is registered.
-            ReceiveBCCEventCallBack = New ReceiveBCCEventDelegate(AddressOf ReceiveBCCEvent)
+            If ReceiveBCCEventCallBack Is Nothing Then ReceiveBCCEventCallBack = New ReceiveBCCEventDelegate(AddressOf ReceiveBCCEvent)
 
             ' Call crwSetReceiveDataBCCEventProc Library DLL Function
             RetVal = crwSetReceiveDataBCCEventProc(CShort(Val(bccPortNo.Text)), _
@@ -359,7 +359,7 @@ Partial Friend Class Form1
         If cepEntry.Checked = True Then
             ' Stored in a field so the delegate stays reachable while the library may still raise
             ' communication events through it.
-            CommEventCallBack = New CommEventDelegate(AddressOf CommEvent)
+            If CommEventCallBack Is Nothing Then CommEventCallBack = New CommEventDelegate(AddressOf CommEvent)
 
             SetCommEventProc.Enabled = False
             'Call crwSetCommEventProc Library DLL Function

@@ -241,7 +241,7 @@ Partial Friend Class Form1
                     RetVal.Text = ""
                     ' Kept in a field so the delegate stays reachable while the library can still
                     ' call it; a local could be collected.
-                    ResponseEventCallBack = AddressOf ResponseEvent
+                    If ResponseEventCallBack Is Nothing Then ResponseEventCallBack = AddressOf ResponseEvent
                     ' -1 sets every bit of the lEvent argument.
                     iRet = crwSetResponseEventProc(iPortNo, 0, 5000, ResponseEventCallBack, 0, -1)
                     DisplayResult(iRet)
