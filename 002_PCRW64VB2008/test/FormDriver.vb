@@ -7,12 +7,16 @@ Public MustInherit Class FormDriver
     ' Where Form1_Load puts the INI file: beside the running program.
     Protected Shared ReadOnly IniPath As String = IO.Path.Combine(Application.StartupPath, "PCardRW64.ini")
     Private ReadOnly window As Form
+    Private ReadOnly label As Control
+    Private ReadOnly retVal As Control
     Private ReadOnly boxes As New List(Of String)
     Private ReadOnly closer As Threading.Thread
     Private closing As Boolean
 
     Protected Sub New(ByVal form As Form)
         window = form
+        label = form.Controls.Find("LbRetValue", True)(0)
+        retVal = form.Controls.Find("RetVal", True)(0)
         form.Show()
         Application.DoEvents()
         closer = New Threading.Thread(AddressOf CloseMessageBoxes)
@@ -68,13 +72,14 @@ Public MustInherit Class FormDriver
             page = page.Parent
         Loop
         If page IsNot Nothing Then DirectCast(page.Parent, TabControl).SelectedTab = DirectCast(page, TabPage)
+        ' A message box of another thread disables the window until it closes, and a disabled
+        ' button ignores the click.
+        Await(Function() window.Enabled)
         button.PerformClick()
     End Sub
 
     ' Clicks a button and waits for the return value of its call.
     Protected Function Click(ByVal button As Button) As String
-        Dim label As Control = window.Controls.Find("LbRetValue", True)(0)
-        Dim retVal As Control = window.Controls.Find("RetVal", True)(0)
         Press(button)
         Await(Function() label.Text.Contains(button.Text) AndAlso retVal.Text <> "")
         Return retVal.Text
