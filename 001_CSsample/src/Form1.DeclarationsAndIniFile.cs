@@ -141,9 +141,7 @@ namespace CS_sample
         /// </summary>
         public classIniFile()
         {
-            string tmpPath;
-            tmpPath = ".\\PCardRW64.ini";
-            m_strIniFilNam = tmpPath;
+            m_strIniFilNam = ".\\PCardRW64.ini";
         }
 
         /// <summary>

@@ -194,11 +194,8 @@ namespace CS_sample
 
 		public static int crwResponseEventProc(short iPortNo, int lEvent, [ MarshalAs(UnmanagedType.BStr) ]string lpData, short iDataLength, int pParam ){
 			string Msg;
-			string iPortNoMsg = iPortNo.ToString();
-			string lEventMsg = lEvent.ToString();
-			string iDataLengthMsg = iDataLength.ToString();
 
-			Msg = "iPortNo = " + iPortNoMsg + " lEvent = " + lEventMsg + " lpData = " + lpData + " iDataLength = " + iDataLengthMsg ;
+			Msg = "iPortNo = " + iPortNo.ToString() + " lEvent = " + lEvent.ToString() + " lpData = " + lpData + " iDataLength = " + iDataLength.ToString() ;
 			MessageBox.Show(Msg,"CallBack結果");
 			return 0;
 		}
@@ -274,11 +271,8 @@ namespace CS_sample
 
 		public static int crwReceiveDataBCCEventProc(short iPortNo, int lEvent, [ MarshalAs(UnmanagedType.BStr) ]string bstrData, short iDataLength, int pParam ){
 			string Msg;
-			string iPortNoMsg = iPortNo.ToString();
-			string lEventMsg = lEvent.ToString();
-			string iDataLengthMsg = iDataLength.ToString();
 
-			Msg = "iPortNo = " + iPortNoMsg + " lEvent = " + lEventMsg + " bstrData = " + bstrData + " iDataLength = " + iDataLengthMsg ;
+			Msg = "iPortNo = " + iPortNo.ToString() + " lEvent = " + lEvent.ToString() + " bstrData = " + bstrData + " iDataLength = " + iDataLength.ToString() ;
 			MessageBox.Show(Msg,"CallBack結果");
 			return 0;
 		}
@@ -385,13 +379,10 @@ namespace CS_sample
 				return 0;
 			}
 			string Msg;
-			string iPortNoMsg = iPortNo.ToString();
-			string lEventMsg = lEvent.ToString();
-			string lBufferLengthMsg = lBufferLength.ToString();
 
 			if (OpEVT_RXCHAR_Return.Checked == true || lEvent != 1){
 				// 戻り処理を表示
-				Msg = "iPortNo = " + iPortNoMsg + " lEvent = " + lEventMsg + " iDataLength = " + lBufferLengthMsg;
+				Msg = "iPortNo = " + iPortNo.ToString() + " lEvent = " + lEvent.ToString() + " iDataLength = " + lBufferLength.ToString();
 				MessageBox.Show(Msg,"CallBack結果");
 			}else if (OpEVT_RXCHAR_Return1.Checked == true){
 				ReceiveData_Click(null,null);
@@ -728,9 +719,7 @@ namespace CS_sample
 
 		private void scrCmdParam_TextChanged(object sender, System.EventArgs e)
 		{
-			int tLen;
-			tLen = scrCmdParam.TextLength;
-			scrParamLen.Text = tLen.ToString();
+			scrParamLen.Text = scrCmdParam.TextLength.ToString();
 		}
 
 		private void repCheckAll_CheckedChanged_1(object sender, System.EventArgs e)
@@ -762,32 +751,24 @@ namespace CS_sample
 
 		private void sdrrSendData_TextChanged_1(object sender, System.EventArgs e)
 		{
-			int tLen;
-			tLen = sdrrSendData.TextLength;
-			sdrrSendDataLen.Text = tLen.ToString();
+			sdrrSendDataLen.Text = sdrrSendData.TextLength.ToString();
 		}
 
 		private void scCmdParam_TextChanged(object sender, System.EventArgs e)
 		{
-			int tLen;
-			tLen = scCmdParam.TextLength;
-			scParamLen.Text = tLen.ToString();
+			scParamLen.Text = scCmdParam.TextLength.ToString();
 		}
 
 		private void sbdqSendData_TextChanged(object sender, System.EventArgs e)
 		{
-			int tLen;
 			//2文字で1バイトのため2で除算
-			tLen = sbdqSendData.TextLength / 2;
 			// Integer division drops an odd trailing character, so 5 characters show as 2 bytes.
-			sbdqSendDataLen.Text = tLen.ToString();
+			sbdqSendDataLen.Text = (sbdqSendData.TextLength / 2).ToString();
 		}
 
 		private void sdbccSendData_TextChanged_1(object sender, System.EventArgs e)
 		{
-			int tLen;
-			tLen = sdbccSendData.TextLength;
-			sdbccSendDataLen.Text = tLen.ToString();
+			sdbccSendDataLen.Text = sdbccSendData.TextLength.ToString();
 		}
 
 		private void OpSendData1_CheckedChanged(object sender, System.EventArgs e)
