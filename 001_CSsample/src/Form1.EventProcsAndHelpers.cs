@@ -285,12 +285,12 @@ namespace CS_sample
 		/// <param name="e"></param>
 		private void SetCommEventProc_Click(object sender, System.EventArgs e) {
 			short	iPortNo; 
-			int		lBufferLength;
+			int		lCallBackData;
 			uint	lEvent = 0;
 			RefreshMsg();
 
 			iPortNo = Int16.Parse(cepPortNo.Text);
-			lBufferLength = 0;
+			lCallBackData = 0;
 
 			// Only a repeat registration is refused. Unregistering (cepEntry unchecked) always
 			// proceeds. The flag changes only when a result arrives, so a second click made before
@@ -338,9 +338,9 @@ namespace CS_sample
 
 			myCallBack3 = myCallBack3 ?? new CallBack3(crwCallBackCommEventProc);
 			if(cepEntry.Checked == true){
-				CallCrwFunction(new CrwSetCommEventProcFunction(iPortNo,  myCallBack3 ,lBufferLength, lEvent, new CrwFunction.CrwFunctionResultHandler(crwSetCommEventProcResultInvoker)));
+				CallCrwFunction(new CrwSetCommEventProcFunction(iPortNo,  myCallBack3 ,lCallBackData, lEvent, new CrwFunction.CrwFunctionResultHandler(crwSetCommEventProcResultInvoker)));
 			}else{
-				CallCrwFunction(new CrwSetCommEventProcFunction(iPortNo,  null ,lBufferLength, lEvent, new CrwFunction.CrwFunctionResultHandler(crwSetCommEventProcResultInvoker)));
+				CallCrwFunction(new CrwSetCommEventProcFunction(iPortNo,  null ,lCallBackData, lEvent, new CrwFunction.CrwFunctionResultHandler(crwSetCommEventProcResultInvoker)));
 			}
 		}
 

@@ -478,16 +478,16 @@ namespace CS_sample
             UInt32 lTimeOut = (UInt32)(System.Int32.Parse(this.scrTimeOut.Text));   // タイムアウト時間
             UInt32 lBusyTimeOut = (UInt32)(System.Int32.Parse(this.scrBusyTimeOut.Text)); // [+PKR]ビジータイムアウト時間
             Int16 iDSRCheck = System.Int16.Parse(this.scrDSRCheck.Text);         // DSRCheckのチェック
-            Int16 iCmCodeLen;
+            Int16 iCmParamLen;
             string sCmCode = this.scrCmdCode.Text;
             string sCmParam = this.scrCmdParam.Text;
             // The length comes from the whole text and is cast to Int16.
-            iCmCodeLen = (Int16)this.scrCmdParam.TextLength;   //コマンドパラメータの文字列長の取得
+            iCmParamLen = (Int16)this.scrCmdParam.TextLength;   //コマンドパラメータの文字列長の取得
             IntPtr pbpCOMSTS = ConvertStringToAnsiBSTR("");                                // 可変長サイズのメモリ領域のアドレスの取得
             IntPtr pbpERRSEN = ConvertStringToAnsiBSTR("");
             IntPtr pbpResDATA = ConvertStringToAnsiBSTR("");
 
-            CallCrwFunction(new CrwSendCommandRRFunction(iPortNo, iRecMode, lTimeOut, lBusyTimeOut, iDSRCheck, sCmCode, sCmParam, iCmCodeLen, ref pbpCOMSTS, ref pbpERRSEN, ref pbpResDATA, crwSendCommandRRResultInvoker));  // 非同期と同期処理を分けて実行
+            CallCrwFunction(new CrwSendCommandRRFunction(iPortNo, iRecMode, lTimeOut, lBusyTimeOut, iDSRCheck, sCmCode, sCmParam, iCmParamLen, ref pbpCOMSTS, ref pbpERRSEN, ref pbpResDATA, crwSendCommandRRResultInvoker));  // 非同期と同期処理を分けて実行
         }
         private void crwSendCommandRRResult(Int16 ret, ref IntPtr bpCOMSTS, ref IntPtr bpERRSEN, ref IntPtr bpResDATA)
         {
@@ -537,11 +537,11 @@ namespace CS_sample
             UInt32  lTimeOut = (UInt32)(System.Int32.Parse(this.scTimeOut.Text));   // タイムアウト時間
             Int16 iDSRCheck = System.Int16.Parse(this.scDSRCheck.Text);         // DSRCheckのチェック
             
-            Int16 iCmCodeLen; 
+            Int16 iCmParamLen; 
             string sCmCode = this.scCmdCode.Text;
             string sCmParam = this.scCmdParam.Text;
-            iCmCodeLen = (Int16)this.scCmdParam.TextLength;    //コマンドパラメータの文字列長の取得
-            CallCrwFunction(new CrwSendCommandFunction(iPortNo, lTimeOut, iDSRCheck, sCmCode, sCmParam, iCmCodeLen, crwSendCommandResultInvoker));  // 非同期と同期処理を分けて実行
+            iCmParamLen = (Int16)this.scCmdParam.TextLength;    //コマンドパラメータの文字列長の取得
+            CallCrwFunction(new CrwSendCommandFunction(iPortNo, lTimeOut, iDSRCheck, sCmCode, sCmParam, iCmParamLen, crwSendCommandResultInvoker));  // 非同期と同期処理を分けて実行
         }
         private void crwSendCommandResult(Int16 ret)
         {
