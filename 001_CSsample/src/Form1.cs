@@ -1057,7 +1057,7 @@ namespace CS_sample
                 }
             }
             // The pointer refers to stack memory of this method.
-            CallCrwFunction(new CrwSendBinaryDataQRFunction(iPortNo, lTimeOut, iDSRCheck, iCTSCheck, (void*)pbSendData, iSendDataLen, crwSendBinaryDataQRResultInvoker));  // 非同期と同期処理を分けて実行
+            CallCrwFunction(new CrwSendBinaryDataQRFunction(iPortNo, lTimeOut, iDSRCheck, iCTSCheck, pbSendData, iSendDataLen, crwSendBinaryDataQRResultInvoker));  // 非同期と同期処理を分けて実行
         }
     }
 }
