@@ -1,4 +1,4 @@
-// Form1 の画面定義 (002 の InitializeComponent と同じ配置)
+// Form1 の画面定義
 using System;
 using System.Drawing;
 using System.Windows.Forms;
