@@ -163,9 +163,9 @@ Partial Friend Class Form1
 		Dim comsts As String
 		' Each output parameter starts as an empty ANSI BSTR allocated here. Every one must go
 		' through ConvertAnsiBSTRToString and then DeleteAnsiBSTR exactly once after the call.
-		Dim c_com_s_t_s As IntPtr = ConvertStringToAnsiBSTR(String.Empty)
+		Dim pComsts As IntPtr = ConvertStringToAnsiBSTR(String.Empty)
 		Dim errsen As String
-		Dim c_e_r_r_s_e_n As IntPtr = ConvertStringToAnsiBSTR(String.Empty)
+		Dim pErrsen As IntPtr = ConvertStringToAnsiBSTR(String.Empty)
 		Dim dsrChk As Short
 		Dim paramLen As Short
 		Dim portNo As Short
@@ -175,7 +175,7 @@ Partial Friend Class Form1
 		Dim cmdParam As String
 		Dim timeOut As Integer
 		Dim resData As String
-		Dim c_r_e_s_d_a_t_a As IntPtr = ConvertStringToAnsiBSTR(String.Empty)
+		Dim pResData As IntPtr = ConvertStringToAnsiBSTR(String.Empty)
 		Dim rc As Short
 		
 		' SendCommand is the only handler here that sets SendFlag to 1. Every other send or
@@ -201,17 +201,17 @@ Partial Friend Class Form1
 		cmdParam = scrCmdParam.Text
 		paramLen = Val(scrParamLen.Text)
 		SendCommandRR.Enabled = False
-		rc = crwSendCommandRR(portNo, recMode, timeOut, busyTime, dsrChk, cmdCode, cmdParam, paramLen, c_com_s_t_s, c_e_r_r_s_e_n, c_r_e_s_d_a_t_a)
+		rc = crwSendCommandRR(portNo, recMode, timeOut, busyTime, dsrChk, cmdCode, cmdParam, paramLen, pComsts, pErrsen, pResData)
 		SendCommandRR.Enabled = True
 		
 		' Each pointer is read into a managed string before it is deleted. Reversing either pair
 		' would read freed memory.
-		comsts = ConvertAnsiBSTRToString(c_com_s_t_s)
-		Call DeleteAnsiBSTR(c_com_s_t_s)
-		errsen = ConvertAnsiBSTRToString(c_e_r_r_s_e_n)
-		Call DeleteAnsiBSTR(c_e_r_r_s_e_n)
-		resData = ConvertAnsiBSTRToString(c_r_e_s_d_a_t_a)
-		Call DeleteAnsiBSTR(c_r_e_s_d_a_t_a)
+		comsts = ConvertAnsiBSTRToString(pComsts)
+		Call DeleteAnsiBSTR(pComsts)
+		errsen = ConvertAnsiBSTRToString(pErrsen)
+		Call DeleteAnsiBSTR(pErrsen)
+		resData = ConvertAnsiBSTRToString(pResData)
+		Call DeleteAnsiBSTR(pResData)
 		
 		scrCOMSTS.Text = comsts
 		scrERRSEN.Text = errsen
@@ -280,15 +280,15 @@ Partial Friend Class Form1
 	Private Sub ReceiveResponse_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ReceiveResponse.Click
 		
 		Dim comsts As String
-		Dim c_com_s_t_s As IntPtr = ConvertStringToAnsiBSTR(String.Empty)
+		Dim pComsts As IntPtr = ConvertStringToAnsiBSTR(String.Empty)
 		Dim errsen As String
-		Dim c_e_r_r_s_e_n As IntPtr = ConvertStringToAnsiBSTR(String.Empty)
+		Dim pErrsen As IntPtr = ConvertStringToAnsiBSTR(String.Empty)
 		Dim dsrChk As Short
 		Dim portNo As Short
 		Dim recMode As Short
 		Dim timeOut As Integer
 		Dim resData As String
-		Dim c_r_e_s_d_a_t_a As IntPtr = ConvertStringToAnsiBSTR(String.Empty)
+		Dim pResData As IntPtr = ConvertStringToAnsiBSTR(String.Empty)
 		Dim rc As Short
 		
 		SendFlag = 0
@@ -307,15 +307,15 @@ Partial Friend Class Form1
 		dsrChk = Val(rrDSRCheck.Text)
 		
 		ReceiveResponse.Enabled = False
-		rc = crwReceiveResponse(portNo, recMode, timeOut, dsrChk, c_com_s_t_s, c_e_r_r_s_e_n, c_r_e_s_d_a_t_a)
+		rc = crwReceiveResponse(portNo, recMode, timeOut, dsrChk, pComsts, pErrsen, pResData)
 		ReceiveResponse.Enabled = True
 		
-		comsts = ConvertAnsiBSTRToString(c_com_s_t_s)
-		Call DeleteAnsiBSTR(c_com_s_t_s)
-		errsen = ConvertAnsiBSTRToString(c_e_r_r_s_e_n)
-		Call DeleteAnsiBSTR(c_e_r_r_s_e_n)
-		resData = ConvertAnsiBSTRToString(c_r_e_s_d_a_t_a)
-		Call DeleteAnsiBSTR(c_r_e_s_d_a_t_a)
+		comsts = ConvertAnsiBSTRToString(pComsts)
+		Call DeleteAnsiBSTR(pComsts)
+		errsen = ConvertAnsiBSTRToString(pErrsen)
+		Call DeleteAnsiBSTR(pErrsen)
+		resData = ConvertAnsiBSTRToString(pResData)
+		Call DeleteAnsiBSTR(pResData)
 		
 		rrCOMSTS.Text = comsts
 		rrERRSEN.Text = errsen
@@ -330,7 +330,7 @@ Partial Friend Class Form1
 		Dim sendData As String
 		' An unmanaged ANSI copy of the send text. It must stay allocated until the DLL call
 		' returns and is freed exactly once afterwards.
-		Dim finalizeptr As IntPtr
+		Dim pSendData As IntPtr
 		Dim rc As Short
 		Dim dsrChk As Short
 		Dim dataLen As Short
@@ -349,18 +349,18 @@ Partial Friend Class Form1
 		dataLen = Val(sdDatalen.Text)
 		' The text is converted with the system ANSI code page, so characters outside it do not
 		' reach the device unchanged.
-		finalizeptr = System.Runtime.InteropServices.Marshal.StringToHGlobalAnsi(sendData)
+		pSendData = System.Runtime.InteropServices.Marshal.StringToHGlobalAnsi(sendData)
 		
 		SendDataWR.Enabled = False
-		rc = crwSendDataWR(portNo, timeOut, dsrChk, finalizeptr, dataLen)
+		rc = crwSendDataWR(portNo, timeOut, dsrChk, pSendData, dataLen)
 		SendDataWR.Enabled = True
-		System.Runtime.InteropServices.Marshal.FreeHGlobal(finalizeptr)
+		System.Runtime.InteropServices.Marshal.FreeHGlobal(pSendData)
 		Call DisplayResult(rc, SendDataWR.Text)
 	End Sub
 	
 	Private Sub SendDataQR_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles SendDataQR.Click
 		Dim sendData As String
-		Dim finalizeptr As IntPtr
+		Dim pSendData As IntPtr
 		Dim rc As Short
 		Dim dsrChk As Short
 		Dim dataLen As Short
@@ -376,12 +376,12 @@ Partial Friend Class Form1
 		dsrChk = Val(sdDSRCheck.Text)
 		sendData = sdData.Text
 		dataLen = Val(sdDatalen.Text)
-		finalizeptr = System.Runtime.InteropServices.Marshal.StringToHGlobalAnsi(sendData)
+		pSendData = System.Runtime.InteropServices.Marshal.StringToHGlobalAnsi(sendData)
 		
 		SendDataQR.Enabled = False
-		rc = crwSendDataQR(portNo, timeOut, dsrChk, finalizeptr, dataLen)
+		rc = crwSendDataQR(portNo, timeOut, dsrChk, pSendData, dataLen)
 		SendDataQR.Enabled = True
-		System.Runtime.InteropServices.Marshal.FreeHGlobal(finalizeptr)
+		System.Runtime.InteropServices.Marshal.FreeHGlobal(pSendData)
 		Call DisplayResult(rc, SendDataQR.Text)
 		
 		If rc = 0 Then
@@ -419,7 +419,7 @@ Partial Friend Class Form1
 		Dim dsrChk As Short
 		Dim portNo As Short
 		Dim resData As String
-		Dim c_r_e_s_d_a_t_a As IntPtr = ConvertStringToAnsiBSTR(String.Empty)
+		Dim pResData As IntPtr = ConvertStringToAnsiBSTR(String.Empty)
 		Dim rc As Short
 		
 		SendFlag = 0
@@ -433,12 +433,12 @@ Partial Friend Class Form1
 		dsrChk = Val(DSRCheck.Text)
 		
 		ReceiveData.Enabled = False
-		rc = crwReceiveData(portNo, dsrChk, c_r_e_s_d_a_t_a, dataLen)
+		rc = crwReceiveData(portNo, dsrChk, pResData, dataLen)
 		ReceiveData.Enabled = True
 		
 		' Read before delete, as in the other receive handlers.
-		resData = ConvertAnsiBSTRToString(c_r_e_s_d_a_t_a)
-		Call DeleteAnsiBSTR(c_r_e_s_d_a_t_a)
+		resData = ConvertAnsiBSTRToString(pResData)
+		Call DeleteAnsiBSTR(pResData)
 		
 		rdResData.Text = resData
 		ToolTip1.SetToolTip(rdResData, resData)
@@ -458,8 +458,8 @@ Partial Friend Class Form1
 		Dim timeOut As Integer
 		Dim resDataLen As Short
 		' Empty ANSI BSTR for the response, converted and deleted once after the call.
-		Dim c_r_e_s_d_a_t_a As IntPtr = ConvertStringToAnsiBSTR(String.Empty)
-		Dim finalizeptr As IntPtr
+		Dim pResData As IntPtr = ConvertStringToAnsiBSTR(String.Empty)
+		Dim pSendData As IntPtr
 		Dim rc As Short
 		
 		SendFlag = 0
@@ -476,16 +476,16 @@ Partial Friend Class Form1
 		dataLen = Val(sdrrSendDataLen.Text)
 		' Freed only after the response has been read, so both unmanaged buffers live across the
 		' call.
-		finalizeptr = System.Runtime.InteropServices.Marshal.StringToHGlobalAnsi(sendData)
+		pSendData = System.Runtime.InteropServices.Marshal.StringToHGlobalAnsi(sendData)
 		
 		SendDataRR.Enabled = False
 		' The call sends the data and returns the response and its length in a single exchange.
-		rc = crwSendDataRR(portNo, retryCount, timeOut, dsrChk, finalizeptr, dataLen, c_r_e_s_d_a_t_a, resDataLen)
+		rc = crwSendDataRR(portNo, retryCount, timeOut, dsrChk, pSendData, dataLen, pResData, resDataLen)
 		SendDataRR.Enabled = True
 		
-		resData = ConvertAnsiBSTRToString(c_r_e_s_d_a_t_a)
-		Call DeleteAnsiBSTR(c_r_e_s_d_a_t_a)
-		System.Runtime.InteropServices.Marshal.FreeHGlobal(finalizeptr)
+		resData = ConvertAnsiBSTRToString(pResData)
+		Call DeleteAnsiBSTR(pResData)
+		System.Runtime.InteropServices.Marshal.FreeHGlobal(pSendData)
 		
 		sdrrResData.Text = resData
 		ToolTip1.SetToolTip(sdrrResData, resData)
@@ -496,7 +496,7 @@ Partial Friend Class Form1
 	
 	Private Sub SendDataBCC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SendDataBCC.Click
 		Dim sendData As String
-		Dim finalizeptr As IntPtr
+		Dim pSendData As IntPtr
 		Dim rc As Short
 		Dim retryCount As Short
 		Dim ackCount As Short
@@ -515,12 +515,12 @@ Partial Friend Class Form1
 		dsrChk = Val(sdbccDSRCheck.Text)
 		sendData = sdbccSendData.Text
 		dataLen = Val(sdbccSendDataLen.Text)
-		finalizeptr = System.Runtime.InteropServices.Marshal.StringToHGlobalAnsi(sendData)
+		pSendData = System.Runtime.InteropServices.Marshal.StringToHGlobalAnsi(sendData)
 		
 		SendDataBCC.Enabled = False
-		rc = crwSendDataBCC(portNo, ackCount, retryCount, timeOut, dsrChk, finalizeptr, dataLen)
+		rc = crwSendDataBCC(portNo, ackCount, retryCount, timeOut, dsrChk, pSendData, dataLen)
 		SendDataBCC.Enabled = True
-		System.Runtime.InteropServices.Marshal.FreeHGlobal(finalizeptr)
+		System.Runtime.InteropServices.Marshal.FreeHGlobal(pSendData)
 		
 		Call DisplayResult(rc, SendDataBCC.Text)
 		
@@ -607,7 +607,7 @@ Partial Friend Class Form1
 		Dim portNo As Short
 		Dim timeOut As Integer
 		Dim resDataLen As Short
-		Dim c_r_e_s_d_a_t_a As IntPtr = ConvertStringToAnsiBSTR(String.Empty)
+		Dim pResData As IntPtr = ConvertStringToAnsiBSTR(String.Empty)
 		Dim rc As Short
 		
 		SendFlag = 0
@@ -624,11 +624,11 @@ Partial Friend Class Form1
 		ReceiveDataBCC.Enabled = False
 		' ackResponse, timeOut and dsrChk come from this tab's boxes. The received data and its
 		' length come back through the last two arguments.
-		rc = crwReceiveDataBCC(portNo, ackResponse, timeOut, dsrChk, c_r_e_s_d_a_t_a, resDataLen)
+		rc = crwReceiveDataBCC(portNo, ackResponse, timeOut, dsrChk, pResData, resDataLen)
 		ReceiveDataBCC.Enabled = True
 		
-		resData = ConvertAnsiBSTRToString(c_r_e_s_d_a_t_a)
-		Call DeleteAnsiBSTR(c_r_e_s_d_a_t_a)
+		resData = ConvertAnsiBSTRToString(pResData)
+		Call DeleteAnsiBSTR(pResData)
 		
 		rdbccResData.Text = resData
 		ToolTip1.SetToolTip(rdbccResData, resData)
