@@ -31,51 +31,51 @@ Partial Friend Class Form1
                 ' leading digits gives 0 and shows as OK.
                 Select Case Val(RetVal.Text)
 
-                    Case 0
+                    Case RET_CRW_SUCCESS
                         RetMsg.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(0, 192, 0))
                         RetMsg.Text = "OK/ACK/RESPONSE"
                         RetVal.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(0, 192, 0))
-                    Case 1
+                    Case RET_CRW_FAILURE
                         RetMsg.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 0))
                         RetMsg.Text = "FAILURE/NAK/READY"
                         RetVal.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 0))
-                    Case 2, 2
+                    Case RET_CRW_BUSY, RET_CRW_NAK_BINARY
                         RetMsg.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 128, 255))
                         RetMsg.Text = "BUSY/NAK_BINARY"
                         RetVal.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 128, 255))
-                    Case 100
+                    Case RET_CRW_ERR_PARAM
                         RetMsg.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 0))
                         RetMsg.Text = "PARAM ERR"
                         RetVal.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 0))
-                    Case 101
+                    Case RET_CRW_ERR_PORT
                         RetMsg.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 0))
                         RetMsg.Text = "PORT ERR"
                         RetVal.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 0))
-                    Case 110
+                    Case RET_CRW_ERR_RES_TIMEOUT
                         RetMsg.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 0))
                         RetMsg.Text = "RES TIMEOUT"
                         RetVal.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 0))
-                    Case 111
+                    Case RET_CRW_ERR_CTS_TIMEOUT
                         RetMsg.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 0))
                         RetMsg.Text = "CTS TIMEOUT"
                         RetVal.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 0))
-                    Case 112
+                    Case RET_CRW_ERR_DSR
                         RetMsg.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 0))
                         RetMsg.Text = "DSR ERR"
                         RetVal.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 0))
-                    Case 120
+                    Case RET_CRW_ERR_BCC_RETRY
                         RetMsg.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 0))
                         RetMsg.Text = "BCC ERR"
                         RetVal.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 0))
-                    Case 200
+                    Case RET_CRW_ERR_COMM_WRITE
                         RetMsg.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 0))
                         RetMsg.Text = "COMM WRITE ERR"
                         RetVal.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 0))
-                    Case 201
+                    Case RET_CRW_ERR_COMM_READ
                         RetMsg.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 0))
                         RetMsg.Text = "COMM READ ERR"
                         RetVal.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 0))
-                    Case 140    '非同期処理実行もしくはスレッド実行中
+                    Case RET_CRW_ERR_BUSY    '非同期処理実行もしくはスレッド実行中
                         RetMsg.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 0))
                         RetMsg.Text = "非同期処理実行中！"
                         RetVal.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 0))
@@ -134,34 +134,34 @@ Partial Friend Class Form1
 
         Select Case lEvent
 
-            Case 1
+            Case EVT_RSP_CRW_RESPONSE
                 MsgBox("Port No." & iPortNo & vbCrLf & "[Answer Data]  = " & retstr & vbCrLf & "Receive Length = " & iDataLen, MsgBoxStyle.Information, "[ReceiveResponseEvent]")
 
-            Case 2
+            Case EVT_RSP_CRW_READY
                 MsgBox("Port No." & iPortNo & vbCrLf & "[Ready Status] = " & retstr & vbCrLf & "Receive Length = " & iDataLen, MsgBoxStyle.Information, "[ReceiveResponseEvent]")
 
-            Case 4
+            Case EVT_RSP_CRW_BUSY
                 MsgBox("Port No." & iPortNo & vbCrLf & "[Busy Status]  = " & retstr & vbCrLf & "Receive Length = " & iDataLen, MsgBoxStyle.Information, "[ReceiveResponseEvent]")
 
-            Case 8
+            Case EVT_RSP_CRW_CANCELED
                 MsgBox("Port No." & iPortNo & vbCrLf & "受信待ち中止！", MsgBoxStyle.Information, "[ReceiveResponseEvent]")
 
-            Case 256
+            Case EVT_RSP_CRW_ERR_RES_TIMEOUT
                 MsgBox("Port No." & iPortNo & vbCrLf & "受信待ちタイムアウト!", MsgBoxStyle.Critical, "[ReceiveResponseEvent]")
 
-            Case 512
+            Case EVT_RSP_CRW_ERR_CTS_TIMEOUT
                 MsgBox("Port No." & iPortNo & vbCrLf & "CTS ON 待ちタイムアウト！", MsgBoxStyle.Critical, "[ReceiveResponseEvent]")
 
-            Case 1024
+            Case EVT_RSP_CRW_ERR_DSR
                 MsgBox("Port No." & iPortNo & vbCrLf & "端末がOFFです！", MsgBoxStyle.Critical, "[ReceiveResponseEvent]")
 
-            Case 2048
+            Case EVT_RSP_CRW_ERR_BCC_RETRY
                 MsgBox("Port No." & iPortNo & vbCrLf & "BCCエラーリトライOVER！", MsgBoxStyle.Critical, "[ReceiveResponseEvent]")
 
-            Case 4096
+            Case EVT_RSP_CRW_ERR_COMM_WRITE
                 MsgBox("Port No." & iPortNo & vbCrLf & "COM Write Error!", MsgBoxStyle.Critical, "[ReceiveResponseEvent]")
 
-            Case 8192
+            Case EVT_RSP_CRW_ERR_COMM_READ
                 MsgBox("Port No." & iPortNo & vbCrLf & "COM Read Error!", MsgBoxStyle.Critical, "[ReceiveResponseEvent]")
 
             Case Else
@@ -187,28 +187,28 @@ Partial Friend Class Form1
 		On Error Resume Next
 		Select Case lEvent
 
-			Case 1
+			Case EVT_BCC_CRW_RESPONSE
                 MsgBox("正常電文受信 [EVT_BCC_CRW_RESPONSE]" & vbCrLf & "Port No." & iPortNo & vbCrLf & "Answer Data  = " & retstr & vbCrLf & "Receive Length = " & iDataLen, MsgBoxStyle.Information, "[ReceiveBCCEvent]")
 
-			Case 8
+			Case EVT_BCC_CRW_CANCELED
                 MsgBox("Port No." & iPortNo & vbCrLf & "受信待ち中止！ [EVT_BCC_CRW_CANCELED]", MsgBoxStyle.Information, "[ReceiveBCCEvent]")
 
-			Case 256
+			Case EVT_BCC_CRW_ERR_RES_TIMEOUT
                 MsgBox("Port No." & iPortNo & vbCrLf & "受信待ちタイムアウト! [EVT_BCC_CRW_ERR_RES_TIMEOUT]", MsgBoxStyle.Critical, "[ReceiveBCCEvent]")
 
-			Case 512
+			Case EVT_BCC_CRW_ERR_CTS_TIMEOUT
                 MsgBox("Port No." & iPortNo & vbCrLf & "CTS ON 待ちタイムアウト！ [EVT_BCC_CRW_ERR_CTS_TIMEOUT]", MsgBoxStyle.Critical, "[ReceiveBCCEvent]")
 
-			Case 1024
+			Case EVT_BCC_CRW_ERR_DSR
 				MsgBox("Port No." & iPortNo & vbCrLf & "端末がOFFです！ [EVT_BCC_CRW_ERR_DSR]", MsgBoxStyle.Critical, "[ReceiveBCCEvent]")
 
-			Case 2048
+			Case EVT_BCC_CRW_ERR_BCC_RETRY
                 MsgBox("Port No." & iPortNo & vbCrLf & "BCCエラーリトライOVER！ [EVT_BCC_CRW_ERR_BCC_RETRY]", MsgBoxStyle.Critical, "[ReceiveBCCEvent]")
 
-			Case 4096
+			Case EVT_BCC_CRW_ERR_COMM_WRITE
                 MsgBox("Port No." & iPortNo & vbCrLf & "COM Write Error! [EVT_BCC_CRW_ERR_COMM_WRITE]", MsgBoxStyle.Critical, "[ReceiveBCCeEvent]")
 
-			Case 8192
+			Case EVT_BCC_CRW_ERR_COMM_READ
                 MsgBox("Port No." & iPortNo & vbCrLf & "COM Read Error! [EVT_BCC_CRW_ERR_COMM_READ]", MsgBoxStyle.Critical, "[ReceiveBCCEvent]")
 
 			Case Else
@@ -238,7 +238,7 @@ Partial Friend Class Form1
         End If
         Select Case lEvent
 
-            Case 1
+            Case EVT_CRW_RXCHAR
                 With Me
                     ' Automatic reading happens only when the group is enabled and the first
                     ' option of the array is unchecked. Otherwise only a notice is shown.
@@ -259,7 +259,7 @@ Partial Friend Class Form1
                     End If
                 End With
 
-            Case 4
+            Case EVT_CRW_TXEMPTY
                 If SendFlag = 1 Then
                     ' An empty RetVal leaves the colours unchanged in RetVal_TextChanged until
                     ' DisplayResult writes the new code.
@@ -267,31 +267,30 @@ Partial Friend Class Form1
                     ' Stored in a form field rather than a local, so the delegate stays referenced
                     ' after this handler returns.
                     If ResponseEventCallBack Is Nothing Then ResponseEventCallBack = AddressOf crwResponseEventProc
-                    ret = crwSetResponseEventProc(iPortNo, 0, 5000, ResponseEventCallBack, 0, -1)
+                    ret = crwSetResponseEventProc(iPortNo, 0, 5000, ResponseEventCallBack, 0, EVT_RSP_CRW_ALL)
                     'retCode取得
                     DisplayResult(ret)
                 Else
                     MsgBox("Port No." & iPortNo & " 送信完了!")
                 End If
 
-            Case 8
+            Case EVT_CRW_CANCELED
                 MsgBox("Port No." & iPortNo & vbCrLf & "受信待ち中止！", MsgBoxStyle.Information, "[COMEvent]")
 
-            Case 256
+            Case EVT_CRW_ERR_FRAME
                 MsgBox("フレミングエラー！", MsgBoxStyle.Critical, "[COMEvent]")
 
-            Case 512
+            Case EVT_CRW_ERR_OVERRUN
                 MsgBox("オーバーランエラー！", MsgBoxStyle.Critical, "[COMEvent]")
 
-            Case 1024
+            Case EVT_CRW_ERR_PARITY
                 MsgBox("パリティエラー！", MsgBoxStyle.Critical, "[COMEvent]")
 
-            Case 4096
+            Case EVT_CRW_CTS
                 MsgBox("CTS Line Change!", MsgBoxStyle.Critical, "[COMEvent]")
 
-            Case 8192
-                ' 36 is YesNo (4) plus Question (32).
-                If MsgBox("DSR が OFF になりました！" & vbCrLf & vbCrLf & "ポートをクローズしますか？", 36, "[COMEvent]") = MsgBoxResult.Yes Then
+            Case EVT_CRW_DSR
+                If MsgBox("DSR が OFF になりました！" & vbCrLf & vbCrLf & "ポートをクローズしますか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "[COMEvent]") = MsgBoxResult.Yes Then
 
                     'ポートをクローズする
                     ret = crwClosePort((iPortNo))
@@ -300,15 +299,15 @@ Partial Friend Class Form1
                     End If
                 End If
 
-            Case 16384
+            Case EVT_CRW_RLSD
                 MsgBox("RLSD Change!", MsgBoxStyle.Critical, "[COMEvent]")
 
-            Case 32768
+            Case EVT_CRW_BREAK
                 'ポートをクローズする
                 ret = crwClosePort((iPortNo))
                 MsgBox("Port No." & iPortNo & vbCrLf & "Break信号検出!" & vbCrLf & "Port:" & iPortNo & " Close!!", MsgBoxStyle.Critical, "[COMEvent]")
 
-            Case 65536
+            Case EVT_CRW_RING
                 MsgBox("RING!", MsgBoxStyle.Critical, "[COMEvent]")
 
             Case Else
