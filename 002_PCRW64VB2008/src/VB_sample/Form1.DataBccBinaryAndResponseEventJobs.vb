@@ -646,38 +646,38 @@ Partial Friend Class Form1
         ' With all boxes checked the mask is -1, with every bit set. Otherwise each box adds its
         ' own bit, and box 9 adds 8, so boxes 0 and 3 give 1 + 256 = 257.
         If repCheckAll.CheckState = CheckState.Checked Then
-            lEventMask = -1
+            lEventMask = EVT_RSP_CRW_ALL
         Else
             lEventMask = 0
             If _repCheck_0.CheckState = CheckState.Checked Then
-                lEventMask = lEventMask + 1
+                lEventMask = lEventMask + EVT_RSP_CRW_RESPONSE
             End If
             If _repCheck_1.CheckState = CheckState.Checked Then
-                lEventMask = lEventMask + 2
+                lEventMask = lEventMask + EVT_RSP_CRW_READY
             End If
             If _repCheck_2.CheckState = CheckState.Checked Then
-                lEventMask = lEventMask + 4
+                lEventMask = lEventMask + EVT_RSP_CRW_BUSY
             End If
             If _repCheck_3.CheckState = CheckState.Checked Then
-                lEventMask = lEventMask + 256
+                lEventMask = lEventMask + EVT_RSP_CRW_ERR_RES_TIMEOUT
             End If
             If _repCheck_4.CheckState = CheckState.Checked Then
-                lEventMask = lEventMask + 512
+                lEventMask = lEventMask + EVT_RSP_CRW_ERR_CTS_TIMEOUT
             End If
             If _repCheck_5.CheckState = CheckState.Checked Then
-                lEventMask = lEventMask + 1024
+                lEventMask = lEventMask + EVT_RSP_CRW_ERR_DSR
             End If
             If _repCheck_6.CheckState = CheckState.Checked Then
-                lEventMask = lEventMask + 2048
+                lEventMask = lEventMask + EVT_RSP_CRW_ERR_BCC_RETRY
             End If
             If _repCheck_7.CheckState = CheckState.Checked Then
-                lEventMask = lEventMask + 4096
+                lEventMask = lEventMask + EVT_RSP_CRW_ERR_COMM_WRITE
             End If
             If _repCheck_8.CheckState = CheckState.Checked Then
-                lEventMask = lEventMask + 8192
+                lEventMask = lEventMask + EVT_RSP_CRW_ERR_COMM_READ
             End If
             If _repCheck_9.CheckState = CheckState.Checked Then
-                lEventMask = lEventMask + 8
+                lEventMask = lEventMask + EVT_RSP_CRW_CANCELED
             End If
         End If
 

@@ -15,7 +15,7 @@ Partial Friend Class Form1
         ' -1 sets every bit of the 32-bit mask, so all events are selected whatever the individual
         ' boxes say.
         If cepCheckAll.CheckState = System.Windows.Forms.CheckState.Checked Then
-            EVTMask = -1
+            EVTMask = EVT_CRW_ALL
         Else
 
             ' Each box adds a different power of two, so the sum equals a bitwise OR. For example,
@@ -23,43 +23,43 @@ Partial Friend Class Form1
             EVTMask = 0
 
             If cepCheck(0).CheckState = System.Windows.Forms.CheckState.Checked Then
-                EVTMask = EVTMask + 1
+                EVTMask = EVTMask + EVT_CRW_RXCHAR
             End If
 
             If cepCheck(1).CheckState = System.Windows.Forms.CheckState.Checked Then
-                EVTMask = EVTMask + 4
+                EVTMask = EVTMask + EVT_CRW_TXEMPTY
             End If
 
             If cepCheck(2).CheckState = System.Windows.Forms.CheckState.Checked Then
-                EVTMask = EVTMask + 256
+                EVTMask = EVTMask + EVT_CRW_ERR_FRAME
             End If
 
             If cepCheck(3).CheckState = System.Windows.Forms.CheckState.Checked Then
-                EVTMask = EVTMask + 512
+                EVTMask = EVTMask + EVT_CRW_ERR_OVERRUN
             End If
 
             If cepCheck(4).CheckState = System.Windows.Forms.CheckState.Checked Then
-                EVTMask = EVTMask + 1024
+                EVTMask = EVTMask + EVT_CRW_ERR_PARITY
             End If
 
             If cepCheck(5).CheckState = System.Windows.Forms.CheckState.Checked Then
-                EVTMask = EVTMask + 4096
+                EVTMask = EVTMask + EVT_CRW_CTS
             End If
 
             If cepCheck(6).CheckState = System.Windows.Forms.CheckState.Checked Then
-                EVTMask = EVTMask + 8192
+                EVTMask = EVTMask + EVT_CRW_DSR
             End If
 
             If cepCheck(7).CheckState = System.Windows.Forms.CheckState.Checked Then
-                EVTMask = EVTMask + 16384
+                EVTMask = EVTMask + EVT_CRW_RLSD
             End If
 
             If cepCheck(8).CheckState = System.Windows.Forms.CheckState.Checked Then
-                EVTMask = EVTMask + 32768
+                EVTMask = EVTMask + EVT_CRW_BREAK
             End If
 
             If cepCheck(9).CheckState = System.Windows.Forms.CheckState.Checked Then
-                EVTMask = EVTMask + 65536
+                EVTMask = EVTMask + EVT_CRW_RING
             End If
 
         End If
@@ -353,7 +353,7 @@ Partial Friend Class Form1
 
         ' -1 selects every event bit regardless of the individual boxes.
         If bccChkAll.CheckState = System.Windows.Forms.CheckState.Checked Then
-            EVTMask = -1
+            EVTMask = EVT_BCC_CRW_ALL
         Else
 
             ' The values are distinct powers of two, and the last box adds 8, below the others.
@@ -361,35 +361,35 @@ Partial Friend Class Form1
             EVTMask = 0
 
             If bccChk_0.CheckState = System.Windows.Forms.CheckState.Checked Then
-                EVTMask = EVTMask + 1
+                EVTMask = EVTMask + EVT_BCC_CRW_RESPONSE
             End If
 
             If bccChk_1.CheckState = System.Windows.Forms.CheckState.Checked Then
-                EVTMask = EVTMask + 256
+                EVTMask = EVTMask + EVT_BCC_CRW_ERR_RES_TIMEOUT
             End If
 
             If bccChk_2.CheckState = System.Windows.Forms.CheckState.Checked Then
-                EVTMask = EVTMask + 512
+                EVTMask = EVTMask + EVT_BCC_CRW_ERR_CTS_TIMEOUT
             End If
 
             If bccChk_3.CheckState = System.Windows.Forms.CheckState.Checked Then
-                EVTMask = EVTMask + 1024
+                EVTMask = EVTMask + EVT_BCC_CRW_ERR_DSR
             End If
 
             If bccChk_4.CheckState = System.Windows.Forms.CheckState.Checked Then
-                EVTMask = EVTMask + 2048
+                EVTMask = EVTMask + EVT_BCC_CRW_ERR_BCC_RETRY
             End If
 
             If bccChk_5.CheckState = System.Windows.Forms.CheckState.Checked Then
-                EVTMask = EVTMask + 4096
+                EVTMask = EVTMask + EVT_BCC_CRW_ERR_COMM_WRITE
             End If
 
             If bccChk_6.CheckState = System.Windows.Forms.CheckState.Checked Then
-                EVTMask = EVTMask + 8192
+                EVTMask = EVTMask + EVT_BCC_CRW_ERR_COMM_READ
             End If
 
             If bccChk_7.CheckState = System.Windows.Forms.CheckState.Checked Then
-                EVTMask = EVTMask + 8
+                EVTMask = EVTMask + EVT_BCC_CRW_CANCELED
             End If
         End If
 
