@@ -726,14 +726,8 @@ Partial Friend Class Form1
     ''' </summary>
     Public Function crwResponseEventProc(ByVal iPortNo As Short, ByVal lEvent As Integer, ByVal lpData As String, ByVal iDataLength As Short, ByVal pParam As Integer) As Short
         Dim resultData As String
-        Dim tstr_lEvent As String
-        Dim tstr_iDataLength As String
-        Dim tstr_iPortNo As String
-        tstr_iPortNo = iPortNo.ToString()
-        tstr_lEvent = lEvent.ToString()
-        tstr_iDataLength = iDataLength.ToString()
 
-        resultData = "iPortNo = " & tstr_iPortNo & " lEvent = " & tstr_lEvent & " lpData = " & lpData & " iDataLength = " & tstr_iDataLength
+        resultData = "iPortNo = " & iPortNo.ToString() & " lEvent = " & lEvent.ToString() & " lpData = " & lpData & " iDataLength = " & iDataLength.ToString()
 
         ' MessageBox.Show is modal and blocks the calling thread until it is closed, so the return
         ' value reaches the caller only then.

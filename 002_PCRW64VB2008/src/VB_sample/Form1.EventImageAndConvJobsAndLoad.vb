@@ -437,14 +437,8 @@ Partial Friend Class Form1
 	''' returns 0.
 	''' </summary>
 	Public Function crwReceiveDataBCCEventProc(ByVal iPortNo As Short, ByVal lEvent As Integer, ByVal lpData As String, ByVal iDataLength As Short, ByVal pParam As Integer) As Short
-		Dim port_No As String
-		Dim l_Event As String
-		Dim data_Length As String
 		Dim dumpStr As String
-		port_No = iPortNo.ToString()
-		l_Event = lEvent.ToString()
-		data_Length = iDataLength.ToString()
-		dumpStr = "iPortNo = " & port_No & " lEvent = " & l_Event & " lpData = " & lpData & " iDataLength = " & data_Length
+		dumpStr = "iPortNo = " & iPortNo.ToString() & " lEvent = " & lEvent.ToString() & " lpData = " & lpData & " iDataLength = " & iDataLength.ToString()
 		MessageBox.Show(dumpStr, "CallBack結果")
 		Return 0
 	End Function
