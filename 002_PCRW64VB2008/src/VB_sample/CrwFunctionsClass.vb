@@ -127,8 +127,6 @@ As Short
     End Sub
 
     Public Overloads Overrides Sub DoCall()
-        Dim o1 As Char = _lpDataBit
-        Dim o2 As Char = _lpParity
         ' Because the two Char fields are passed ByRef, their values after the call are whatever
         ' the library left in them.
         _ret = crwOpenPort(_iPortNo, _lBaudRate, _lpDataBit, _lpParity)

@@ -440,7 +440,7 @@ Partial Friend Class Form1
 
     Private Sub SendBinaryDataQR_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles SendBinaryDataQR.Click
 
-        Dim intTest As Object
+        Dim charPos As Object
         Dim strInputValue As String
         Dim shtCountNum As Short
         Dim bytBuff() As Byte
@@ -463,13 +463,12 @@ Partial Friend Class Form1
 
                 intbytBuff = 0
 
-                For intTest = 1 To Len(sbdqSendData.Text) Step 2
-                    strInputValue = Mid(sbdqSendData.Text, intTest, 2)
+                For charPos = 1 To Len(sbdqSendData.Text) Step 2
+                    strInputValue = Mid(sbdqSendData.Text, charPos, 2)
 
                     ' "&H" makes CByte read the pair as hex, so "1B" gives 27. A pair with non-hex
                     ' characters raises an exception.
-                    Dim Varint1 As Byte = CByte("&H" & strInputValue)
-                    bytBuff(intbytBuff) = Varint1
+                    bytBuff(intbytBuff) = CByte("&H" & strInputValue)
                     intbytBuff = CShort(intbytBuff + 1)
                 Next
             Else

@@ -445,7 +445,7 @@ Partial Friend Class Form1
     Private Sub Form1_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Dim Ver As String = String.Empty
         Dim fVer As String = String.Empty
-        Dim Mjr As String = String.Empty
+        Dim LogFlg_INI As String = String.Empty
         ' LoadFlag is True while the SelectedIndex assignments below raise their change events,
         ' and False again only at the end of this method.
         LoadFlag = True
@@ -466,11 +466,11 @@ Partial Friend Class Form1
             CreateINI()
         End If
 
-        Mjr = ReadINI("Log", "Logging", INIFName)
+        LogFlg_INI = ReadINI("Log", "Logging", INIFName)
 
         ' The combo index is the Logging value plus one: -1 maps to 0 and 2 maps to 3. Any other
         ' value leaves the selection unchanged.
-        Select Case Mjr
+        Select Case LogFlg_INI
             Case "-1"
                 CmbLog.SelectedIndex = 0
             Case "0"
