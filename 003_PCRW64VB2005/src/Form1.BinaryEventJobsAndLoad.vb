@@ -43,7 +43,7 @@ Partial Friend Class Form1
 
     Private Sub SendBinaryDataQR_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles SendBinaryDataQR.Click
         Dim RetValue As Object ' Short
-        Dim strDate As Object
+        Dim charPos As Object
         Dim intData As Byte
         Dim sendLen As Short
         Dim SendDt() As Byte
@@ -69,10 +69,10 @@ Partial Friend Class Form1
 
             '                下限      上限      増分
             i = 0
-            For strDate = 1 To Len(sbdqSendData.Text) Step 2
+            For charPos = 1 To Len(sbdqSendData.Text) Step 2
                 ' Each two-character slice is parsed as hex, e.g. "1F" -> 31; a non-hex pair
                 ' throws and is not caught here.
-                intData = CByte("&H" + Mid(sbdqSendData.Text, strDate, 2))
+                intData = CByte("&H" + Mid(sbdqSendData.Text, charPos, 2))
                 SendDt(i) = intData
                 i = i + 1
             Next
@@ -545,7 +545,7 @@ Partial Friend Class Form1
 
     Private Sub Form1_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Dim crwVer As FileVersionInfo
-        Dim DLLVer As String = String.Empty, DLLFVer As String = String.Empty, LogVer As String = String.Empty
+        Dim AppVer As String = String.Empty, DLLFVer As String = String.Empty, LogFlg_INI As String = String.Empty
 
         ToolTip1 = New ToolTip
         ToolTip1.AutomaticDelay = 10000 '10000ms = 10sec
@@ -561,11 +561,11 @@ Partial Friend Class Form1
         INIFName = Application.StartupPath + "\PCardRW64.ini"
 
         '*****DLL INI File Version*****
-        DLLVer = Application.ProductVersion
+        AppVer = Application.ProductVersion
         DLLFVer += crwVer.FileVersion
         DLLMajor += CStr(crwVer.ProductMajorPart)
 
-        Me.Text = "PCardRW64.Dll 関数Test Program VB2005 Ver:" & DLLVer & " [ DLL Ver:" & _
+        Me.Text = "PCardRW64.Dll 関数Test Program VB2005 Ver:" & AppVer & " [ DLL Ver:" & _
         DLLFVer & " ]" 'Set ReadMe Label & Version
 
         ' A missing or different Name value is taken to mean the INI file is absent or foreign, so
@@ -575,10 +575,10 @@ Partial Friend Class Form1
         End If
 
         '*****Logging YES or NO*****
-        LogVer = ReadINI("Log", "Logging", INIFName)
+        LogFlg_INI = ReadINI("Log", "Logging", INIFName)
         ' The combo index is the stored value plus one, "-1" -> 0 up to "2" -> 3; any other value
         ' leaves the selection unchanged.
-        Select Case LogVer
+        Select Case LogFlg_INI
             Case "-1"
                 CmbLog.SelectedIndex = 0
             Case "0"

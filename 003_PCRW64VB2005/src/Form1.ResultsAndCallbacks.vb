@@ -310,14 +310,14 @@ Partial Friend Class Form1
     Private Sub CmbLog_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbLog.SelectedIndexChanged
         Dim answer As Short
 
-        Dim fName As String = String.Empty
+        Dim LogFlg_INI As String = String.Empty
         ' The old value is read before it is overwritten, so a change can be detected.
-        fName = Trim(ReadINI("Log", "Logging", INIFName))
+        LogFlg_INI = Trim(ReadINI("Log", "Logging", INIFName))
 
         ' Only the first two characters of the selection are stored, trimmed.
         WriteINI("Log", "Logging", Trim(Microsoft.VisualBasic.Left(CmbLog.Text, 2)), INIFName)
         ' A changed value prompts for a restart; Yes exits the application.
-        If Not fName = Trim(Microsoft.VisualBasic.Left(CmbLog.Text, 2)) Then
+        If Not LogFlg_INI = Trim(Microsoft.VisualBasic.Left(CmbLog.Text, 2)) Then
             answer = MsgBox("LOG設定の設定が変更になっており、反映させるには一度アプリケーションを再起動させる必要があります。" & vbCrLf & "終了させる場合は[はい]を、しない場合は[いいえ]をクリックして下さい", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.Critical, Nothing)
             If answer = MsgBoxResult.Yes Then
                 Application.Exit()
