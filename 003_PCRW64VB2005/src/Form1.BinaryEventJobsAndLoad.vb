@@ -112,7 +112,7 @@ Partial Friend Class Form1
                 ' Entry selects registration rather than cancel.
                 SSTab1.SelectedIndex = 4
                 SetCommEventProc.Enabled = False
-                cepCheckAll.CheckState = 0
+                cepCheckAll.CheckState = CheckState.Unchecked
                 cepCheck(0).CheckState = System.Windows.Forms.CheckState.Checked
                 cepCheck(2).CheckState = System.Windows.Forms.CheckState.Checked
                 cepCheck(3).CheckState = System.Windows.Forms.CheckState.Checked
@@ -168,25 +168,25 @@ Partial Friend Class Form1
 
         ReceiveBinaryData.Enabled = False
 
-        Dim BufferPointr As IntPtr
+        Dim BufferPointer As IntPtr
 
         Try
             ' Alloocate unmanaged memory.
-            BufferPointr = Marshal.AllocHGlobal(Math.Max(4096, CInt(Val(rbdResDataLen.Text)))) '4096bytes. 512!
+            BufferPointer = Marshal.AllocHGlobal(Math.Max(4096, CInt(Val(rbdResDataLen.Text)))) '4096bytes. 512!
 
-            RetVal = crwReceiveBinaryData(CShort(Val(rbdPortNo.Text)), CInt(Val(rbdTimeOut.Text)), CShort(Val(rbdDSRCheck.Text)), BufferPointr, CShort(Val(rbdResDataLen.Text)), lpDataLen)
+            RetVal = crwReceiveBinaryData(CShort(Val(rbdPortNo.Text)), CInt(Val(rbdTimeOut.Text)), CShort(Val(rbdDSRCheck.Text)), BufferPointer, CShort(Val(rbdResDataLen.Text)), lpDataLen)
 
             ' An upper bound of lpDataLen - 1 gives exactly lpDataLen elements; with lpDataLen = 0
             ' the bound is -1, so the array is empty and the copy below moves nothing.
             ReDim ResData(CShort(lpDataLen - 1))
-            Marshal.Copy(BufferPointr, ResData, 0, lpDataLen)
+            Marshal.Copy(BufferPointer, ResData, 0, lpDataLen)
 
         Catch Ex As System.Exception
             BaseLib.ExceptionCatch(Ex)
         Finally
-            ' Runs even when the call throws; if AllocHGlobal itself failed, BufferPointr is still
+            ' Runs even when the call throws; if AllocHGlobal itself failed, BufferPointer is still
             ' IntPtr.Zero and FreeHGlobal does nothing with it.
-            Marshal.FreeHGlobal(BufferPointr)
+            Marshal.FreeHGlobal(BufferPointer)
         End Try
 
         ReceiveBinaryData.Enabled = True
@@ -214,23 +214,23 @@ Partial Friend Class Form1
 
         RetMsgInitialize()
         '*****Set Responce() Event Check Task *****
-        If repCheckAll.CheckState = 1 Then
+        If repCheckAll.CheckState = CheckState.Checked Then
             ' As an Integer, &HFFFFFFFF is -1, so all 32 event bits are set.
             CmdChkAllSw = &HFFFFFFFF
         Else
             CmdChkAllSw = 0
             ' Each box adds a distinct bit at most once, so the sum equals a bitwise Or; e.g.
             ' boxes 0 and 3 give &H101. Box 9 maps to &H8, not to the next higher bit.
-            If _repCheck_0.CheckState = 1 Then CmdChkAllSw = CmdChkAllSw + &H1
-            If _repCheck_1.CheckState = 1 Then CmdChkAllSw = CmdChkAllSw + &H2
-            If _repCheck_2.CheckState = 1 Then CmdChkAllSw = CmdChkAllSw + &H4
-            If _repCheck_3.CheckState = 1 Then CmdChkAllSw = CmdChkAllSw + &H100
-            If _repCheck_4.CheckState = 1 Then CmdChkAllSw = CmdChkAllSw + &H200
-            If _repCheck_5.CheckState = 1 Then CmdChkAllSw = CmdChkAllSw + &H400
-            If _repCheck_6.CheckState = 1 Then CmdChkAllSw = CmdChkAllSw + &H800
-            If _repCheck_7.CheckState = 1 Then CmdChkAllSw = CmdChkAllSw + &H1000
-            If _repCheck_8.CheckState = 1 Then CmdChkAllSw = CmdChkAllSw + &H2000
-            If _repCheck_9.CheckState = 1 Then CmdChkAllSw = CmdChkAllSw + &H8
+            If _repCheck_0.CheckState = CheckState.Checked Then CmdChkAllSw = CmdChkAllSw + &H1
+            If _repCheck_1.CheckState = CheckState.Checked Then CmdChkAllSw = CmdChkAllSw + &H2
+            If _repCheck_2.CheckState = CheckState.Checked Then CmdChkAllSw = CmdChkAllSw + &H4
+            If _repCheck_3.CheckState = CheckState.Checked Then CmdChkAllSw = CmdChkAllSw + &H100
+            If _repCheck_4.CheckState = CheckState.Checked Then CmdChkAllSw = CmdChkAllSw + &H200
+            If _repCheck_5.CheckState = CheckState.Checked Then CmdChkAllSw = CmdChkAllSw + &H400
+            If _repCheck_6.CheckState = CheckState.Checked Then CmdChkAllSw = CmdChkAllSw + &H800
+            If _repCheck_7.CheckState = CheckState.Checked Then CmdChkAllSw = CmdChkAllSw + &H1000
+            If _repCheck_8.CheckState = CheckState.Checked Then CmdChkAllSw = CmdChkAllSw + &H2000
+            If _repCheck_9.CheckState = CheckState.Checked Then CmdChkAllSw = CmdChkAllSw + &H8
         End If
 
 
@@ -279,20 +279,20 @@ Partial Friend Class Form1
 
         RetMsgInitialize()
         '*****Set BCC() Event Check Task *****
-        If bccChkAll.CheckState = 1 Then
+        If bccChkAll.CheckState = CheckState.Checked Then
             CmdChkAllSw = &HFFFFFFFF
         Else
             CmdChkAllSw = 0
             ' Box 0 is &H1, boxes 1 to 6 run &H100 to &H2000, and box 7 is &H8; e.g. boxes 0 and 7
             ' give &H9.
-            If bccChk_0.CheckState = 1 Then CmdChkAllSw = CmdChkAllSw + &H1
-            If bccChk_1.CheckState = 1 Then CmdChkAllSw = CmdChkAllSw + &H100
-            If bccChk_2.CheckState = 1 Then CmdChkAllSw = CmdChkAllSw + &H200
-            If bccChk_3.CheckState = 1 Then CmdChkAllSw = CmdChkAllSw + &H400
-            If bccChk_4.CheckState = 1 Then CmdChkAllSw = CmdChkAllSw + &H800
-            If bccChk_5.CheckState = 1 Then CmdChkAllSw = CmdChkAllSw + &H1000
-            If bccChk_6.CheckState = 1 Then CmdChkAllSw = CmdChkAllSw + &H2000
-            If bccChk_7.CheckState = 1 Then CmdChkAllSw = CmdChkAllSw + &H8
+            If bccChk_0.CheckState = CheckState.Checked Then CmdChkAllSw = CmdChkAllSw + &H1
+            If bccChk_1.CheckState = CheckState.Checked Then CmdChkAllSw = CmdChkAllSw + &H100
+            If bccChk_2.CheckState = CheckState.Checked Then CmdChkAllSw = CmdChkAllSw + &H200
+            If bccChk_3.CheckState = CheckState.Checked Then CmdChkAllSw = CmdChkAllSw + &H400
+            If bccChk_4.CheckState = CheckState.Checked Then CmdChkAllSw = CmdChkAllSw + &H800
+            If bccChk_5.CheckState = CheckState.Checked Then CmdChkAllSw = CmdChkAllSw + &H1000
+            If bccChk_6.CheckState = CheckState.Checked Then CmdChkAllSw = CmdChkAllSw + &H2000
+            If bccChk_7.CheckState = CheckState.Checked Then CmdChkAllSw = CmdChkAllSw + &H8
         End If
 
         If bccEntry.Checked = True Then
@@ -338,22 +338,22 @@ Partial Friend Class Form1
 
         RetMsgInitialize()
         '*****Set Communication Event() Event Check Task *****
-        If cepCheckAll.CheckState = 1 Then
+        If cepCheckAll.CheckState = CheckState.Checked Then
             CmdChkAllSw = &HFFFFFFFF
         Else
             CmdChkAllSw = 0
             ' Box 0 is &H1 and box 1 is &H4; boxes 2 to 9 run upward from &H100, skipping &H800;
             ' e.g. boxes 0 and 9 give &H10001.
-            If _cepCheck_0.CheckState = 1 Then CmdChkAllSw = CmdChkAllSw + &H1
-            If _cepCheck_1.CheckState = 1 Then CmdChkAllSw = CmdChkAllSw + &H4
-            If _cepCheck_2.CheckState = 1 Then CmdChkAllSw = CmdChkAllSw + &H100
-            If _cepCheck_3.CheckState = 1 Then CmdChkAllSw = CmdChkAllSw + &H200
-            If _cepCheck_4.CheckState = 1 Then CmdChkAllSw = CmdChkAllSw + &H400
-            If _cepCheck_5.CheckState = 1 Then CmdChkAllSw = CmdChkAllSw + &H1000
-            If _cepCheck_6.CheckState = 1 Then CmdChkAllSw = CmdChkAllSw + &H2000
-            If _cepCheck_7.CheckState = 1 Then CmdChkAllSw = CmdChkAllSw + &H4000
-            If _cepCheck_8.CheckState = 1 Then CmdChkAllSw = CmdChkAllSw + &H8000
-            If _cepCheck_9.CheckState = 1 Then CmdChkAllSw = CmdChkAllSw + &H10000
+            If _cepCheck_0.CheckState = CheckState.Checked Then CmdChkAllSw = CmdChkAllSw + &H1
+            If _cepCheck_1.CheckState = CheckState.Checked Then CmdChkAllSw = CmdChkAllSw + &H4
+            If _cepCheck_2.CheckState = CheckState.Checked Then CmdChkAllSw = CmdChkAllSw + &H100
+            If _cepCheck_3.CheckState = CheckState.Checked Then CmdChkAllSw = CmdChkAllSw + &H200
+            If _cepCheck_4.CheckState = CheckState.Checked Then CmdChkAllSw = CmdChkAllSw + &H400
+            If _cepCheck_5.CheckState = CheckState.Checked Then CmdChkAllSw = CmdChkAllSw + &H1000
+            If _cepCheck_6.CheckState = CheckState.Checked Then CmdChkAllSw = CmdChkAllSw + &H2000
+            If _cepCheck_7.CheckState = CheckState.Checked Then CmdChkAllSw = CmdChkAllSw + &H4000
+            If _cepCheck_8.CheckState = CheckState.Checked Then CmdChkAllSw = CmdChkAllSw + &H8000
+            If _cepCheck_9.CheckState = CheckState.Checked Then CmdChkAllSw = CmdChkAllSw + &H10000
         End If
         '*****Set Communication Event() CallBack Function(Ingle Pointer)*****
         If cepEntry.Checked = True Then
@@ -598,8 +598,8 @@ Partial Friend Class Form1
 
         'SELECT CASE Sel Send Data -crwSendQR, cSendBCCQR
         SendFlag = 0 'Sending Data Select Radio Button is Current View Data
-        repCheckAll.CheckState = 0
-        cepCheckAll.CheckState = 0
+        repCheckAll.CheckState = CheckState.Unchecked
+        cepCheckAll.CheckState = CheckState.Unchecked
 
         cpPortNo.SelectedIndex = 0
         scrPortNo.SelectedIndex = 0
