@@ -25,9 +25,12 @@ Public MustInherit Class FormDriver
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        ' A message box shown from another thread disables the window, and Mono then ignores Close.
-        Await(Function() window.Enabled)
-        window.Close()
+        ' A message box shown from another thread disables the window, and Mono then ignores Close:
+        ' it is sent again until the window is gone, so a late close can't shut the next test's port.
+        Await(Function()
+                  If window.Enabled AndAlso Not window.IsDisposed Then window.Close()
+                  Return window.IsDisposed
+              End Function)
         closing = True
         closer.Join()
     End Sub
