@@ -293,7 +293,7 @@ Partial Friend Class Form1
                 If MsgBox("DSR が OFF になりました！" & vbCrLf & vbCrLf & "ポートをクローズしますか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "[COMEvent]") = MsgBoxResult.Yes Then
 
                     'ポートをクローズする
-                    ret = crwClosePort((iPortNo))
+                    ret = crwClosePort(iPortNo)
                     If ret = 0 Then
                         MsgBox("ポートをクローズしました！", MsgBoxStyle.Information, "[COMEvent]")
                     End If
@@ -304,7 +304,7 @@ Partial Friend Class Form1
 
             Case EVT_CRW_BREAK
                 'ポートをクローズする
-                ret = crwClosePort((iPortNo))
+                ret = crwClosePort(iPortNo)
                 MsgBox("Port No." & iPortNo & vbCrLf & "Break信号検出!" & vbCrLf & "Port:" & iPortNo & " Close!!", MsgBoxStyle.Critical, "[COMEvent]")
 
             Case EVT_CRW_RING
