@@ -198,7 +198,7 @@ Partial Friend Class Form1
         Next tmpi
 
         rbdResData.Text = tmpstr
-        ToolTip1.SetToolTip(rbdResData, CStr(tmpstr))
+        ToolTip1.SetToolTip(rbdResData, tmpstr)
 
         rbdDataLenRes.Text = CStr(lpDataLen)
         DisplayResult(RetVal, ReceiveBinaryData.Text) 'Set Return Message on Form
@@ -588,7 +588,7 @@ Partial Friend Class Form1
             Case "2"
                 CmbLog.SelectedIndex = 3
         End Select
-        ToolTip1.SetToolTip(CmbLog, CStr(CmbLog.Text))
+        ToolTip1.SetToolTip(CmbLog, CmbLog.Text)
 
         opPortNo.SelectedIndex = 0
         opBaudRate.SelectedIndex = 3
