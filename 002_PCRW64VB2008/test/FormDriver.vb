@@ -12,6 +12,9 @@ Public MustInherit Class FormDriver
     Private ReadOnly boxes As New List(Of String)
     Private ReadOnly closer As Threading.Thread
     Private closing As Boolean
+    ' The boxes stay referenced for the whole run: a collected box's finalizer would act on the
+    ' window it belonged to from the finalizer thread.
+    Private Shared ReadOnly seen As New List(Of Form)
 
     Protected Sub New(ByVal form As Form)
         window = form
@@ -37,7 +40,6 @@ Public MustInherit Class FormDriver
 
     ' Reads and closes every message box as soon as it shows, whichever thread opened it.
     Private Sub CloseMessageBoxes()
-        Dim seen As New List(Of Form)
         Do Until closing
             Dim forms As Form() = {}
             Try
@@ -46,13 +48,14 @@ Public MustInherit Class FormDriver
                 ' Another thread opened or closed a form while the list was read: read it again.
             End Try
             For Each f As Form In forms
-                If f.GetType().Name = "MessageBoxForm" AndAlso Not seen.Contains(f) AndAlso f.IsHandleCreated Then
+                SyncLock seen
+                    If f.GetType().Name <> "MessageBoxForm" OrElse seen.Contains(f) OrElse Not f.IsHandleCreated Then Continue For
                     seen.Add(f)
-                    SyncLock boxes
-                        boxes.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
-                    End SyncLock
-                    f.BeginInvoke(New MethodInvoker(AddressOf f.Close))
-                End If
+                End SyncLock
+                SyncLock boxes
+                    boxes.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                End SyncLock
+                f.BeginInvoke(New MethodInvoker(AddressOf f.Close))
             Next
             Threading.Thread.Sleep(20)
         Loop
@@ -62,11 +65,23 @@ Public MustInherit Class FormDriver
     Protected Sub Await(ByVal condition As Func(Of Boolean))
         Dim until As Date = Now.AddSeconds(10)
         Do Until condition() OrElse Now > until
-            Application.DoEvents()
+            If Quiet() Then Application.DoEvents()
             Threading.Thread.Sleep(10)
         Loop
         Assert.True(condition(), "timed out")
     End Sub
+
+    ' A message box of another thread disables every window when it opens and enables them when it
+    ' closes, from its own thread; Mono can corrupt memory and crash if this thread paints
+    ' meanwhile, so the messages wait until the box has gone.
+    Private Function Quiet() As Boolean
+        Try
+            If window.Enabled AndAlso Not Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.InvokeRequired) Then Return True
+        Catch ex As InvalidOperationException
+        End Try
+        Threading.Thread.Sleep(100)
+        Return False
+    End Function
 
     ' Clicks a button on its tab page, as a user can only click what is shown.
     Protected Sub Press(ByVal button As Button)
