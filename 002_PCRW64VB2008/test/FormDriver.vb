@@ -61,10 +61,12 @@ Public MustInherit Class FormDriver
         Loop
     End Sub
 
-    ' Pumps the form's messages until the condition holds.
+    ' Pumps the form's messages until the condition holds. The condition is read only while no box
+    ' of another thread is open: a closing box re-enables the window from its own thread and
+    ' repaints it, so the window is already enabled before that box is done with it.
     Protected Sub Await(ByVal condition As Func(Of Boolean))
         Dim until As Date = Now.AddSeconds(10)
-        Do Until condition() OrElse Now > until
+        Do Until (Quiet() AndAlso condition()) OrElse Now > until
             If Quiet() Then Application.DoEvents()
             Threading.Thread.Sleep(10)
         Loop
