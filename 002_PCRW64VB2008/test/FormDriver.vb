@@ -48,14 +48,13 @@ Public MustInherit Class FormDriver
                 ' Another thread opened or closed a form while the list was read: read it again.
             End Try
             For Each f As Form In forms
-                SyncLock seen
-                    If f.GetType().Name <> "MessageBoxForm" OrElse seen.Contains(f) OrElse Not f.IsHandleCreated Then Continue For
+                If f.GetType().Name = "MessageBoxForm" AndAlso Not seen.Contains(f) AndAlso f.IsHandleCreated Then
                     seen.Add(f)
-                End SyncLock
-                SyncLock boxes
-                    boxes.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
-                End SyncLock
-                f.BeginInvoke(New MethodInvoker(AddressOf f.Close))
+                    SyncLock boxes
+                        boxes.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                    End SyncLock
+                    f.BeginInvoke(New MethodInvoker(AddressOf f.Close))
+                End If
             Next
             Threading.Thread.Sleep(20)
         Loop
@@ -66,8 +65,10 @@ Public MustInherit Class FormDriver
     ' repaints it, so the window is already enabled before that box is done with it.
     Protected Sub Await(ByVal condition As Func(Of Boolean))
         Dim until As Date = Now.AddSeconds(10)
-        Do Until (Quiet() AndAlso condition()) OrElse Now > until
-            If Quiet() Then Application.DoEvents()
+        Do
+            Dim calm As Boolean = Quiet()
+            If (calm AndAlso condition()) OrElse Now > until Then Exit Do
+            If calm Then Application.DoEvents()
             Threading.Thread.Sleep(10)
         Loop
         Assert.True(condition(), "timed out")
